@@ -1,0 +1,52 @@
+Partial Class Principal
+    Inherits MetroFramework.Forms.MetroForm
+
+    Friend WithEvents TiempoInicio As System.Windows.Forms.Timer
+    Friend WithEvents PanelPrincipal As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents BtMin As System.Windows.Forms.Button
+    Friend WithEvents BtMax As System.Windows.Forms.Button
+    Friend WithEvents BtClose As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Private WithEvents pictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents PNMultimedia As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Lb3 As System.Windows.Forms.Label
+    Friend WithEvents ExploradorArchivos1 As VcExplCtrl.ExploradorArchivos
+    Friend WithEvents TiempoMensaje As System.Windows.Forms.Timer
+    Friend WithEvents Button11 As System.Windows.Forms.Button
+    Friend WithEvents VistaPrevia1 As VCcomMArchPrew.VistaPrevia
+    Friend WithEvents ControlCanciones1 As VCcomMArchPrew.ControlCanciones
+    Friend WithEvents PNDescargas As System.Windows.Forms.Panel
+    Friend WithEvents PNConfiguraciones As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents PNAcercaDe As System.Windows.Forms.Panel
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents CentroDescargas1 As DwnlMng.CentroDescargas
+    Friend WithEvents ControlMultimedia1 As SndScrVry.ControlMultimedia
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents Lb12 As System.Windows.Forms.Label
+    Friend WithEvents Lb11 As System.Windows.Forms.Label
+    Friend WithEvents Lb10 As System.Windows.Forms.Label
+    Friend WithEvents Lb9 As System.Windows.Forms.Label
+    Friend WithEvents Op0 As System.Windows.Forms.RadioButton
+    Friend WithEvents Pn1 As System.Windows.Forms.Panel
+    Friend WithEvents Pic1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Lb8 As System.Windows.Forms.Label
+    Friend WithEvents Lb4 As System.Windows.Forms.Label
+    Friend WithEvents Lb7 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+End Class
