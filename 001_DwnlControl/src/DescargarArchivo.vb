@@ -29,7 +29,7 @@ Public Class DescargarArchivo
             DirDescarga = DIRECTORIO_DESCARGA
             URL_ONLINE = URL_MEDIA
             ' The name changes only with the time of day, down to the millisecond.
-            ArchivoTemporalRUTA = "C:\AppDev\VCherry\DownloadTempFiles\0\Temp_" & TimeOfDay.Day & TimeOfDay.Month & TimeOfDay.Year & TimeOfDay.Hour & TimeOfDay.Minute & TimeOfDay.Second & TimeOfDay.Millisecond & ".temp"
+            ArchivoTemporalRUTA = "C:/MelraTix/VCherry/DownloadTempFiles/0/Temp_" & TimeOfDay.Day & TimeOfDay.Month & TimeOfDay.Year & TimeOfDay.Hour & TimeOfDay.Minute & TimeOfDay.Second & TimeOfDay.Millisecond & ".temp"
             ' ---> Empezar a descargar
             Dim TER As WebRequest = WebRequest.Create(URL_MEDIA)
             Dim RTA As WebResponse = TER.GetResponse()
@@ -46,7 +46,7 @@ Public Class DescargarArchivo
             Cancelacion = False
             ' When the target already exists, nothing is downloaded yet. Panel1 asks first:
             ' Button3 starts the download and Button4 ends without downloading.
-            If My.Computer.FileSystem.FileExists(DirDescarga & "\" & NOMBRE) Then
+            If My.Computer.FileSystem.FileExists(DirDescarga & "/" & NOMBRE) Then
                 Label7.Text = DirDescarga & " \ " & NOMBRE
                 Panel1.Visible = True
             Else
@@ -59,7 +59,7 @@ Public Class DescargarArchivo
         Catch ex As Exception
             ' <--- Enviar error de descarga  :  No se Encuentra
             Dim DOC As New XmlDocument()
-            DOC.Load("C:\AppDev\VCherry\Lang\" & Idioma.ToUpper & ".xml")
+            DOC.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper & ".xml")
             Dim RootElements As XmlNodeList = CType(DOC.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
             For Each Element As XmlElement In RootElements
                 RaiseEvent MostrarMensaje(Element.GetAttribute("ErrorDescarga"), Element.GetAttribute("ErrorDescargaMensaje1"))
@@ -74,7 +74,7 @@ Public Class DescargarArchivo
         Catch ex As Exception
             ' <--- Enviar error de descarga  :  No se Encuentra
             Dim DOC As New XmlDocument()
-            DOC.Load("C:\AppDev\VCherry\Lang\" & Idioma.ToUpper & ".xml")
+            DOC.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper & ".xml")
             Dim RootElements As XmlNodeList = CType(DOC.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
             For Each Element As XmlElement In RootElements
                 RaiseEvent MostrarMensaje(Element.GetAttribute("ErrorDescarga"), Element.GetAttribute("ErrorDescargaMensaje1"))
@@ -181,7 +181,7 @@ Public Class DescargarArchivo
             If Cancelacion = False Then
                 ' Overwrite is True because an existing file only gets here after the user
                 ' confirmed with Button3.
-                My.Computer.FileSystem.CopyFile(ArchivoTemporalRUTA, DirDescarga & "\" & NOMBRE, True)
+                My.Computer.FileSystem.CopyFile(ArchivoTemporalRUTA, DirDescarga & "/" & NOMBRE, True)
                 Try
                     My.Computer.FileSystem.DeleteFile(ArchivoTemporalRUTA)
                 Catch ex As Exception
@@ -189,7 +189,7 @@ Public Class DescargarArchivo
                 End Try
                 ' -- Archivo Descargado
                 Dim DOC As New XmlDocument()
-                DOC.Load("C:\AppDev\VCherry\Lang\" & Idioma.ToUpper & ".xml")
+                DOC.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper & ".xml")
                 Dim RootElements As XmlNodeList = CType(DOC.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
                 For Each Element As XmlElement In RootElements
                     RaiseEvent MostrarMensaje(Element.GetAttribute("ArchivoDescargado"), Element.GetAttribute("PuedeBuscarlo") & " <<" & DirDescarga & ">>.")
@@ -220,7 +220,7 @@ Public Class DescargarArchivo
     ''' </summary>
     Public Sub Inicio()
         Dim DOC As New XmlDocument()
-        DOC.Load("C:\AppDev\VCherry\Lang\" & Idioma.ToUpper & ".xml")
+        DOC.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper & ".xml")
         Dim RootElements As XmlNodeList = CType(DOC.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
         For Each Element As XmlElement In RootElements
             Label5.Text = Element.GetAttribute("ArchivoExiste")

@@ -41,9 +41,9 @@ Public Class DescargarVariosArchivos
         For I As Integer = 0 To URL_MEDIA_ARCHIVOS.Count - 1
             Dim RUTA As String
             If MODO_NOMBRADO = 0 Then
-                RUTA = DIRECTORIO_DESCARGA & "\" & NOMBRE_ARHIVO_ONLINE(URL_MEDIA_ARCHIVOS(I))
+                RUTA = DIRECTORIO_DESCARGA & "/" & NOMBRE_ARHIVO_ONLINE(URL_MEDIA_ARCHIVOS(I))
             Else
-                RUTA = DIRECTORIO_DESCARGA & "\" & NOMBRE_ARCHIVOS(I)
+                RUTA = DIRECTORIO_DESCARGA & "/" & NOMBRE_ARCHIVOS(I)
             End If
             If My.Computer.FileSystem.FileExists(RUTA) Then
 
@@ -60,7 +60,7 @@ Public Class DescargarVariosArchivos
             ''ENCONTRAR LINGUAJE
             Dim doc As New XmlDocument
             doc.XmlResolver = Nothing
-            doc.Load("C:\MelraTix\VCherry\Lang\" & Idioma.ToUpper() & ".xml")
+            doc.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper() & ".xml")
 
             ''CARGAR ELEMENTO
             Dim elemento1 As XmlNodeList = DirectCast(doc.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
@@ -108,13 +108,13 @@ Public Class DescargarVariosArchivos
             Label3.Text = DescargadoT & " " & TOTAL_ARCHIVOS & " " & ArchivosT & " - " & TOTAL_ARCHIVOS - Contador & " " & ArchivosRestantesT
             Err = False
 
-            ArchivoTemporal = "C:\MelraTix\VCherry\DownloadTempFiles\0\" &
+            ArchivoTemporal = "C:/MelraTix/VCherry/DownloadTempFiles/0/" &
             "Temp_" & TimeOfDay.Day & TimeOfDay.Month & TimeOfDay.Year & TimeOfDay.Hour & TimeOfDay.Minute & TimeOfDay.Second & TimeOfDay.Millisecond & ".temp"
 
             If MODO_NOMBRE = 0 Then
-                RUTA_FINAL = CARPETA_DESCARGAS & "\" & NOMBRE_ARHIVO_ONLINE(DIRECCION_URL)
+                RUTA_FINAL = CARPETA_DESCARGAS & "/" & NOMBRE_ARHIVO_ONLINE(DIRECCION_URL)
             Else
-                RUTA_FINAL = CARPETA_DESCARGAS & "\" & LISTA_NOMBRES(0)
+                RUTA_FINAL = CARPETA_DESCARGAS & "/" & LISTA_NOMBRES(0)
             End If
 
             ''''===== OBTENER TAMAÑO =========
@@ -139,7 +139,7 @@ Public Class DescargarVariosArchivos
             ''ENCONTRAR LINGUAJE
             Dim doc As New XmlDocument
             doc.XmlResolver = Nothing
-            doc.Load("C:\MelraTix\VCherry\Lang\" & Idioma.ToUpper() & ".xml")
+            doc.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper() & ".xml")
 
             ''CARGAR ELEMENTO
             Dim elemento1 As XmlNodeList = DirectCast(doc.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
@@ -220,7 +220,7 @@ Public Class DescargarVariosArchivos
             ''ENCONTRAR LINGUAJE
             Dim doc As New XmlDocument
             doc.XmlResolver = Nothing
-            doc.Load("C:\MelraTix\VCherry\Lang\" & Idioma.ToUpper() & ".xml")
+            doc.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper() & ".xml")
 
             ''CARGAR ELEMENTO
             Dim elemento1 As XmlNodeList = DirectCast(doc.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
@@ -335,7 +335,7 @@ Public Class DescargarVariosArchivos
         '''''ENCONTRAR LINGUAJE
         Dim doc As New XmlDocument
         doc.XmlResolver = Nothing
-        doc.Load("C:\MelraTix\VCherry\Lang\" & Idioma.ToUpper() & ".xml")
+        doc.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper() & ".xml")
 
         ''CARGAR ELEMENTO
         Dim elemento1 As XmlNodeList = DirectCast(doc.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")

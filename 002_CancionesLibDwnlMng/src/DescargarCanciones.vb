@@ -48,20 +48,20 @@ Public Class DescargarCanciones
             Try
                 ' DownloadFile arguments: show UI, a 100 ms connection timeout, overwrite.
                 ' Cancelling the dialog throws, so a cancel falls into the Catch.
-                My.Computer.Network.DownloadFile(CancionesLinks(Idioma), "C:\MelraTix\VCherry\DownloadTempFiles\Canciones\Canciones.xml", "", "", True, 100, True, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
+                My.Computer.Network.DownloadFile(CancionesLinks(Idioma), "C:/MelraTix/VCherry/DownloadTempFiles/Canciones/Canciones.xml", "", "", True, 100, True, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
                 If Url.Count = 0 Then
                     FlowLayoutPanel1.Controls.Clear()
-                    FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\NoInternetConection.png")
+                    FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/NoInternetConection.png")
                 Else
                     RaiseEvent DescargarVariosArchivos(Url)
                 End If
             Catch ex As Exception
                 FlowLayoutPanel1.Controls.Clear()
-                FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\NoInternetConection.png")
+                FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/NoInternetConection.png")
             End Try
         Else
             FlowLayoutPanel1.Controls.Clear()
-            FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\NoInternetConection.png")
+            FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/NoInternetConection.png")
         End If
     End Sub
     Sub Inicio()
@@ -72,12 +72,12 @@ Public Class DescargarCanciones
             Panel2.Visible = True
         Else
             Panel2.Visible = False
-            PictureBox1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\Can_Min_0.jpg.jpg")
+            PictureBox1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/Can_Min_0.jpg.jpg")
             FlowLayoutPanel1.BackgroundImage = Nothing
             FlowLayoutPanel1.Controls.Clear()
             If My.Computer.Network.IsAvailable = True Then
                 Try
-                    My.Computer.Network.DownloadFile(CancionesLinks(Idioma), "C:\MelraTix\VCherry\DownloadTempFiles\Canciones\Canciones.xml", "", "", True, 100, True, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
+                    My.Computer.Network.DownloadFile(CancionesLinks(Idioma), "C:/MelraTix/VCherry/DownloadTempFiles/Canciones/Canciones.xml", "", "", True, 100, True, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
                     ' The lists are cleared only after the catalog download succeeds. A failed
                     ' refresh leaves the previous lists, and so the previous Url indexes, in
                     ' place.
@@ -89,7 +89,7 @@ Public Class DescargarCanciones
                     ' With no resolver, loading the downloaded catalog does not fetch external
                     ' DTDs or entities.
                     xmldoc.XmlResolver = Nothing
-                    xmldoc.Load("C:\MelraTix\VCherry\DownloadTempFiles\Canciones\Canciones.xml")
+                    xmldoc.Load("C:/MelraTix/VCherry/DownloadTempFiles/Canciones/Canciones.xml")
                     Dim xmlnode As XmlNodeList
                     ' Expects a DwnlMng element holding Canciones720p elements. Any exception from
                     ' here down ends in the Catch and shows the no-connection image.
@@ -138,7 +138,7 @@ Public Class DescargarCanciones
                             ' rejected the name, the fallback image is shown.
                             PictureBox1.BackgroundImage = Image.FromFile(RutaMiniatura(MiniaturaNombre.Item(i)))
                         Catch ex As Exception
-                            PictureBox1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\Canciones_miniatura_error.jpg")
+                            PictureBox1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/Canciones_miniatura_error.jpg")
                         End Try
                         PictureBox1.BackgroundImageLayout = ImageLayout.Stretch
                         PictureBox1.Location = New Size(3, 3)
@@ -194,18 +194,18 @@ Public Class DescargarCanciones
                     ' An empty catalog disables "download all" and shows the empty-download image.
                     If Url.Count = 0 Then
                         Button1.Enabled = False
-                        FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\DescargaVacio.png")
+                        FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/DescargaVacio.png")
                     Else
                         Button1.Enabled = True
                         FlowLayoutPanel1.BackgroundImage = Nothing
                     End If
                 Catch ex As Exception
                     FlowLayoutPanel1.Controls.Clear()
-                    FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\NoInternetConection.png")
+                    FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/NoInternetConection.png")
                 End Try
             Else
                 FlowLayoutPanel1.Controls.Clear()
-                FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\NoInternetConection.png")
+                FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/NoInternetConection.png")
             End If
         End If
     End Sub
@@ -215,7 +215,7 @@ Public Class DescargarCanciones
     ''' C:\MelraTix\VCherry\x.jpg and is rejected.
     ''' </summary>
     Private Function RutaMiniatura(Nombre As String) As String
-        Dim Base As String = IO.Path.GetFullPath("C:\MelraTix\VCherry\DownloadTempFiles\Canciones\")
+        Dim Base As String = IO.Path.GetFullPath("C:/MelraTix/VCherry/DownloadTempFiles/Canciones/")
         Dim Ruta As String = IO.Path.GetFullPath(Base & Nombre & ".jpg")
         If Not Ruta.StartsWith(Base, StringComparison.OrdinalIgnoreCase) Then Return Nothing
         Return Ruta
@@ -227,7 +227,7 @@ Public Class DescargarCanciones
     ''' </summary>
     Private Function CancionesDisponible(Idiom As String) As Boolean
         Dim xmldoc As New XmlDocument
-        xmldoc.Load("C:\MelraTix\VCherry\Lang\" & Idioma.ToUpper & "_Config.xml")
+        xmldoc.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper & "_Config.xml")
         Dim xmlnode As XmlNodeList
         xmlnode = CType(xmldoc.GetElementsByTagName("Config")(0), XmlElement).GetElementsByTagName("CentroDescargas")
         For Each XE As XmlElement In xmlnode
@@ -240,7 +240,7 @@ Public Class DescargarCanciones
     ''' </summary>
     Private Function CancionesLinks(Idiom As String) As String
         Dim xmldoc As New XmlDocument
-        xmldoc.Load("C:\MelraTix\VCherry\Lang\" & Idioma.ToUpper & "_Config.xml")
+        xmldoc.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper & "_Config.xml")
         Dim xmlnode As XmlNodeList
         xmlnode = CType(xmldoc.GetElementsByTagName("Config")(0), XmlElement).GetElementsByTagName("CentroDescargas")
         For Each XE As XmlElement In xmlnode
@@ -253,7 +253,7 @@ Public Class DescargarCanciones
     ''' </summary>
     Private Sub CargaIdioma(Idiom As String)
         Dim xmldoc As New XmlDocument
-        xmldoc.Load("C:\MelraTix\VCherry\Lang\" & Idiom.ToUpper & ".xml")
+        xmldoc.Load("C:/MelraTix/VCherry/Lang/" & Idiom.ToUpper & ".xml")
         Dim xmlnode As XmlNodeList
         xmlnode = CType(xmldoc.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
         For Each XE As XmlElement In xmlnode

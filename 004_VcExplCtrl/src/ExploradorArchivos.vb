@@ -43,20 +43,20 @@ Public Class ExploradorArchivos
         FlowLayoutPanel1.Visible = False
         ListaMultimedia.Visible = True
         Label1.Text = "Seleccione un archivo"
-        ListaMultimedia.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\Bienvenida.png")
-        Small.Images.Add(Image.FromFile("C:\MelraTix\VCherry\Images\IconMusic.png"), Color.Transparent)
-        Small.Images.Add(Image.FromFile("C:\MelraTix\VCherry\Images\IconDocument.png"), Color.Transparent)
-        Small.Images.Add(Image.FromFile("C:\MelraTix\VCherry\Images\IconVideo.png"), Color.Transparent)
-        Small.Images.Add(Image.FromFile("C:\MelraTix\VCherry\Images\IconImage.png"), Color.Transparent)
-        Small.Images.Add(Image.FromFile("C:\MelraTix\VCherry\Images\IconSystemFile.png"), Color.Transparent)
-        Small.Images.Add(Image.FromFile("C:\MelraTix\VCherry\Images\IconTxt.png"), Color.Transparent)
-        Large.Images.Add(Image.FromFile("C:\MelraTix\VCherry\Images\LargeIconMusic.png"), Color.Transparent)
-        Large.Images.Add(Image.FromFile("C:\MelraTix\VCherry\Images\LargeIconDocument.png"), Color.Transparent)
-        Large.Images.Add(Image.FromFile("C:\MelraTix\VCherry\Images\LargeIconVideo.png"), Color.Transparent)
-        Large.Images.Add(Image.FromFile("C:\MelraTix\VCherry\Images\LargeIconImage.png"), Color.Transparent)
-        Large.Images.Add(Image.FromFile("C:\MelraTix\VCherry\Images\LargeIconSystemFile.png"), Color.Transparent)
-        Large.Images.Add(Image.FromFile("C:\MelraTix\VCherry\Images\LargeIconTxt.png"), Color.Transparent)
-        IconoCarpeta.Images.Add(Image.FromFile("C:\MelraTix\VCherry\Images\IconoCarpeta.png"))
+        ListaMultimedia.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/Bienvenida.png")
+        Small.Images.Add(Image.FromFile("C:/MelraTix/VCherry/Images/IconMusic.png"), Color.Transparent)
+        Small.Images.Add(Image.FromFile("C:/MelraTix/VCherry/Images/IconDocument.png"), Color.Transparent)
+        Small.Images.Add(Image.FromFile("C:/MelraTix/VCherry/Images/IconVideo.png"), Color.Transparent)
+        Small.Images.Add(Image.FromFile("C:/MelraTix/VCherry/Images/IconImage.png"), Color.Transparent)
+        Small.Images.Add(Image.FromFile("C:/MelraTix/VCherry/Images/IconSystemFile.png"), Color.Transparent)
+        Small.Images.Add(Image.FromFile("C:/MelraTix/VCherry/Images/IconTxt.png"), Color.Transparent)
+        Large.Images.Add(Image.FromFile("C:/MelraTix/VCherry/Images/LargeIconMusic.png"), Color.Transparent)
+        Large.Images.Add(Image.FromFile("C:/MelraTix/VCherry/Images/LargeIconDocument.png"), Color.Transparent)
+        Large.Images.Add(Image.FromFile("C:/MelraTix/VCherry/Images/LargeIconVideo.png"), Color.Transparent)
+        Large.Images.Add(Image.FromFile("C:/MelraTix/VCherry/Images/LargeIconImage.png"), Color.Transparent)
+        Large.Images.Add(Image.FromFile("C:/MelraTix/VCherry/Images/LargeIconSystemFile.png"), Color.Transparent)
+        Large.Images.Add(Image.FromFile("C:/MelraTix/VCherry/Images/LargeIconTxt.png"), Color.Transparent)
+        IconoCarpeta.Images.Add(Image.FromFile("C:/MelraTix/VCherry/Images/IconoCarpeta.png"))
         ItemRepMost.Enabled = False
         ItemAbrAppPre.Enabled = False
         TextBox1.AutoCompleteMode = AutoCompleteMode.SuggestAppend
@@ -64,9 +64,9 @@ Public Class ExploradorArchivos
         '--------CARGAMOS LA CONFIGURACION-----------
         CargaConfiguraciones()
         '----------Definimos las rutas y los directorios---------
-        CarpetaCanciones = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\VCherry\Canciones"
-        CarpetaMultimedia = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\VCherry\Multimedia"
-        CarpetaBroadcasting = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\VCherry\Broadcasting"
+        CarpetaCanciones = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/VCherry/Canciones"
+        CarpetaMultimedia = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/VCherry/Multimedia"
+        CarpetaBroadcasting = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/VCherry/Broadcasting"
         My.Computer.FileSystem.CreateDirectory(CarpetaCanciones)
         My.Computer.FileSystem.CreateDirectory(CarpetaMultimedia)
         My.Computer.FileSystem.CreateDirectory(CarpetaBroadcasting)
@@ -87,13 +87,13 @@ Public Class ExploradorArchivos
             'Deso de del msismo ano y el mimo mes (iguales)
             If CalendarioS(2) = CalendarioE(2) Then
                 If CalendarioS(1) = CalendarioE(1) Then
-                    ruta = CarpetaMultimedia & "\Semana del " &
+                    ruta = CarpetaMultimedia & "/Semana del " &
                            CalendarioS(0) & " al " &
                            CalendarioE(0) & " de " &
                            semanaActual(CInt(CalendarioS(1))) & " del " &
                            CalendarioS(2)
                 Else
-                    ruta = CarpetaMultimedia & "\Semana del " &
+                    ruta = CarpetaMultimedia & "/Semana del " &
                            CalendarioS(0) & " de " &
                            semanaActual(CInt(CalendarioS(1))) & " al " &
                            CalendarioE(0) & " de " &
@@ -101,7 +101,7 @@ Public Class ExploradorArchivos
                            CalendarioS(2)
                 End If
             Else
-                ruta = CarpetaMultimedia & "\Semana del " &
+                ruta = CarpetaMultimedia & "/Semana del " &
                        CalendarioS(0) & " de " &
                        semanaActual(CInt(CalendarioS(1))) & " del " &
                        CalendarioS(2) & " al " &
@@ -129,13 +129,13 @@ Public Class ExploradorArchivos
             'Dial del formato de la ruta
             If CalendarioS(2) = CalendarioE(2) Then
                 If CalendarioS(1) = CalendarioE(1) Then
-                    ruta = CarpetaMultimedia & "\Semana del " &
+                    ruta = CarpetaMultimedia & "/Semana del " &
                            CalendarioS(0) & " al " &
                            CalendarioE(0) & " de " &
                            semanaActual(CInt(CalendarioS(1))) & " del " &
                            CalendarioS(2)
                 Else
-                    ruta = CarpetaMultimedia & "\Semana del " &
+                    ruta = CarpetaMultimedia & "/Semana del " &
                            CalendarioS(0) & " de " &
                            semanaActual(CInt(CalendarioS(1))) & " al " &
                            CalendarioE(0) & " de " &
@@ -143,7 +143,7 @@ Public Class ExploradorArchivos
                            CalendarioS(2)
                 End If
             Else
-                ruta = CarpetaMultimedia & "\Semana del " &
+                ruta = CarpetaMultimedia & "/Semana del " &
                        CalendarioS(0) & " de " &
                        semanaActual(CInt(CalendarioS(1))) & " del " &
                        CalendarioS(2) & " al " &
@@ -175,7 +175,7 @@ Public Class ExploradorArchivos
         Dim xmlDOC As New XmlDocument
         ' With no resolver, external DTDs and entities are not fetched while loading.
         xmlDOC.XmlResolver = Nothing
-        xmlDOC.Load("C:\MelraTix\VCherry\Settings\VcExplCtrlConfig.xml")
+        xmlDOC.Load("C:/MelraTix/VCherry/Settings/VcExplCtrlConfig.xml")
         ' Only the first VcExplCtrl element is read. If it holds several Config elements, the last
         ' one wins. A missing file or root element throws.
         Dim xlmNODEs As XmlNodeList = DirectCast(xmlDOC.GetElementsByTagName("VcExplCtrl")(0), XmlElement).GetElementsByTagName("Config")
@@ -205,7 +205,7 @@ Public Class ExploradorArchivos
                    " <Config Vista=" & Chr(34) & Vista & Chr(34) & " DistanciaDivisor=" & Chr(34) & DistanciaDivisor & Chr(34) & "/>" & SLT &
                    "</VcExplCtrl>"
         '-------ESCRIBIMOS EN EL ARCHIVO XML-------
-        My.Computer.FileSystem.WriteAllText("C:\MelraTix\VCherry\Settings\VcExplCtrlConfig.xml", FileStringConfig, False)
+        My.Computer.FileSystem.WriteAllText("C:/MelraTix/VCherry/Settings/VcExplCtrlConfig.xml", FileStringConfig, False)
     End Sub
     ''' <summary>
     ''' Returns the Monday of the week that contains currentDate. Only the day of week is read from
@@ -440,15 +440,15 @@ Public Class ExploradorArchivos
             For I As Integer = 0 To ARCHIVOS.Length - 1
                 Dim ArchivoX As FileInfo = ARCHIVOS(I)
                 ' Hidden files are left out of both ArchivosEnCarpeta and the list.
-                Dim Attribute As FileAttributes = File.GetAttributes(Directorio & "\" & ArchivoX.ToString)
+                Dim Attribute As FileAttributes = File.GetAttributes(Directorio & "/" & ArchivoX.Name)
                 If (Attribute And FileAttributes.Hidden) = FileAttributes.Hidden Then
                 Else
-                    ArchivosEnCarpeta.Add(Directorio & "\" & ArchivoX.ToString)
+                    ArchivosEnCarpeta.Add(Directorio & "/" & ArchivoX.Name)
                 End If
 
             Next
             If ArchivosEnCarpeta.Count = 0 Then
-                ListaMultimedia.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\DirectorioVacio.png")
+                ListaMultimedia.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/DirectorioVacio.png")
                 Label1.Text = "0 elementos en " & Directorio
             Else
                 ListaMultimedia.BackgroundImage = Nothing
@@ -459,7 +459,7 @@ Public Class ExploradorArchivos
             ' folder.
             RutaActual = Directorio
         Catch ex As Exception
-            ListaMultimedia.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\ErrorDirectorioFondo.png")
+            ListaMultimedia.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/ErrorDirectorioFondo.png")
             RaiseEvent MostrarMensaje("Error al acceder al directorio", "Error al acceder a << " & Directorio & " >>")
             Label1.Text = "Error al acceder al directorio [" & Directorio & "]"
             ListaMultimedia.Items.Clear()
@@ -480,7 +480,7 @@ Public Class ExploradorArchivos
                         ' and an empty title.
                         Dim Playlist As New TagLib.Mpeg4.File(ArchivosEnCarpeta(i))
                         Large.Images.Add(ArchivosEnCarpeta(i), GetImageFromByteArray(Playlist.Tag.Pictures(0).Data.Data))
-                        Small.Images.Add(ArchivosEnCarpeta(i), Image.FromFile("C:\MelraTix\VCherry\Images\IconVideo.png"))
+                        Small.Images.Add(ArchivosEnCarpeta(i), Image.FromFile("C:/MelraTix/VCherry/Images/IconVideo.png"))
                         ' Replace removes every occurrence of the extension text in the name, not
                         ' only the trailing one.
                         Dim Lista_Data() As String = {My.Computer.FileSystem.GetFileInfo(ArchivosEnCarpeta(i)).Name.Replace(My.Computer.FileSystem.GetFileInfo(ArchivosEnCarpeta(i)).Extension, ""),
@@ -508,7 +508,7 @@ Public Class ExploradorArchivos
                 Case ".jpg", ".Jpg", ".JPG", ".jpeg", ".Jpeg", ".JPEG", ".png", ".Png", ".PNG", ".bmp", ".Bmp", ".BMP", ".gif", ".Gif", ".GIF"
                     Try
                         Large.Images.Add(ArchivosEnCarpeta(i), Image.FromFile(ArchivosEnCarpeta(i)))
-                        Small.Images.Add(ArchivosEnCarpeta(i), Image.FromFile("C:\MelraTix\VCherry\Images\IconImage.png"))
+                        Small.Images.Add(ArchivosEnCarpeta(i), Image.FromFile("C:/MelraTix/VCherry/Images/IconImage.png"))
                         Dim Lista_Data() As String = {My.Computer.FileSystem.GetFileInfo(ArchivosEnCarpeta(i)).Name.Replace(My.Computer.FileSystem.GetFileInfo(ArchivosEnCarpeta(i)).Extension, ""),
                                                         "",
                                                          "Archivo " & My.Computer.FileSystem.GetFileInfo(ArchivosEnCarpeta(i)).Extension.Trim("."c),
@@ -535,9 +535,9 @@ Public Class ExploradorArchivos
                             ' from the tag.
                             Large.Images.Add(ArchivosEnCarpeta(i), Playlist.Tag2.Artwork(0))
                         Catch ex As Exception
-                            Large.Images.Add(ArchivosEnCarpeta(i), Image.FromFile("C:\MelraTix\VCherry\Images\LargeIconMusic.png"))
+                            Large.Images.Add(ArchivosEnCarpeta(i), Image.FromFile("C:/MelraTix/VCherry/Images/LargeIconMusic.png"))
                         End Try
-                        Small.Images.Add(ArchivosEnCarpeta(i), Image.FromFile("C:\MelraTix\VCherry\Images\IconMusic.png"))
+                        Small.Images.Add(ArchivosEnCarpeta(i), Image.FromFile("C:/MelraTix/VCherry/Images/IconMusic.png"))
                         Dim Lista_Data() As String = {My.Computer.FileSystem.GetFileInfo(ArchivosEnCarpeta(i)).Name.Replace(My.Computer.FileSystem.GetFileInfo(ArchivosEnCarpeta(i)).Extension, ""),
                                                       Playlist.Tag2.Title,
                                                        "Archivo " & My.Computer.FileSystem.GetFileInfo(ArchivosEnCarpeta(i)).Extension.Trim("."c),
@@ -662,7 +662,7 @@ Public Class ExploradorArchivos
         Numero.Clear()
         Dim xmlDOC2 As New XmlDocument
         xmlDOC2.XmlResolver = Nothing
-        xmlDOC2.Load("C:\MelraTix\VCherry\Lang\S_Canciones.xml")
+        xmlDOC2.Load("C:/MelraTix/VCherry/Lang/S_Canciones.xml")
         ' Song numbers come from the Num attribute and are kept as text, so a leading zero stays
         ' in the file name.
         Dim xlmNODEs As XmlNodeList = DirectCast(xmlDOC2.GetElementsByTagName("VCcomMArchPrew")(0), XmlElement).GetElementsByTagName("Cancion")
@@ -674,7 +674,7 @@ Public Class ExploradorArchivos
             ' This file name pattern must match BT_Click, which rebuilds the path from the button
             ' name. Example: Num "5" gives the button "BT_mp4_5" and the file "sjjm_S_5_r720p.mp4"
             ' in CarpetaCanciones. A button is created only when the file exists.
-            Dim Cancion_Path As String = CarpetaCanciones & "\sjjm_S_" & Numero(i) & "_r720p.mp4"
+            Dim Cancion_Path As String = CarpetaCanciones & "/sjjm_S_" & Numero(i) & "_r720p.mp4"
             If My.Computer.FileSystem.FileExists(Cancion_Path) Then
                 Dim BT_Cancion As New Button
                 BT_Cancion.Name = "BT_mp4_" & Numero(i)
@@ -694,7 +694,7 @@ Public Class ExploradorArchivos
 
         Next
         If ArchivosX = 0 Then
-            FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\CancionesVacio.png")
+            FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/CancionesVacio.png")
         Else
             FlowLayoutPanel1.BackgroundImage = Nothing
         End If
@@ -706,7 +706,7 @@ Public Class ExploradorArchivos
             Dim BotonNombre As String = Boton.Name
             If BotonNombre.Contains("BT_mp4_") Then
                 Dim Cancion_Number As String = BotonNombre.Replace("BT_mp4_", "")
-                Dim Cancion_Path As String = CarpetaCanciones & "\sjjm_S_" & Cancion_Number & "_r720p.mp4"
+                Dim Cancion_Path As String = CarpetaCanciones & "/sjjm_S_" & Cancion_Number & "_r720p.mp4"
                 ' A song click raises selection, not playback.
                 RaiseEvent EventoSeleccion(Cancion_Path)
             End If

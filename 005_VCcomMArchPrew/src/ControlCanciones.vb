@@ -43,7 +43,7 @@ Public Class ControlCanciones
         Dim doc As New XmlDocument()
         ' External DTDs and entities referenced by the file are not fetched.
         doc.XmlResolver = Nothing
-        doc.Load("C:\MelraTix\VCherry\Lang\" + Idioma.ToUpper + "_Canciones.xml")
+        doc.Load("C:/MelraTix/VCherry/Lang/" + Idioma.ToUpper + "_Canciones.xml")
         ' Throws a NullReferenceException if the file has no VCcomMArchPrew element, because item
         ' 0 is then Nothing.
         Dim Idiomas As XmlNodeList = DirectCast(doc.GetElementsByTagName("VCcomMArchPrew")(0), XmlElement).GetElementsByTagName("Cancion")
@@ -55,7 +55,7 @@ Public Class ControlCanciones
         ' order, so reordering either loop breaks the index mapping.
         For i As Integer = 0 To ListaCanciones.Count - 1 Step 1
             'Filtrar Canciones
-            Dim Archivo As String = CarpetaCanciones + "\" + "sjjm_" + Idioma + "_" + Numero(i) + "_" + "r720p" + ".mp4"
+            Dim Archivo As String = CarpetaCanciones + "/" + "sjjm_" + Idioma + "_" + Numero(i) + "_" + "r720p" + ".mp4"
             If My.Computer.FileSystem.FileExists(Archivo) Then
                 NombresDeCanciones.Add(ListaCanciones(i))
                 RutasDeCanciones.Add(Archivo)
@@ -63,7 +63,7 @@ Public Class ControlCanciones
         Next
         For i As Integer = 0 To ListaCanciones.Count - 1 Step 1
             'Filtrar Canciones
-            Dim Archivo As String = CarpetaCanciones + "\" + "sjjm_" + Idioma + "_" + Numero(i) + ".mp3"
+            Dim Archivo As String = CarpetaCanciones + "/" + "sjjm_" + Idioma + "_" + Numero(i) + ".mp3"
             If My.Computer.FileSystem.FileExists(Archivo) Then
                 ' A song that has both files is listed twice: once by name and once as "Audio
                 ' [name]".
@@ -105,7 +105,7 @@ Public Class ControlCanciones
         If ComboBox1.SelectedIndex = -1 Then
             Dim doc As New XmlDocument()
             doc.XmlResolver = Nothing
-            doc.Load("C:\MelraTix\VCherry\Lang\" + Idioma.ToUpper + ".xml")
+            doc.Load("C:/MelraTix/VCherry/Lang/" + Idioma.ToUpper + ".xml")
             Dim Idiomas As XmlNodeList = DirectCast(doc.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
             For Each eiIdioma As XmlElement In Idiomas
                 ' The message is raised once for each Elementos element. If there are none,
@@ -121,7 +121,7 @@ Public Class ControlCanciones
         Else
             Dim doc As New XmlDocument()
             doc.XmlResolver = Nothing
-            doc.Load("C:\MelraTix\VCherry\Lang\" + Idioma.ToUpper + ".xml")
+            doc.Load("C:/MelraTix/VCherry/Lang/" + Idioma.ToUpper + ".xml")
             Dim Idiomas As XmlNodeList = DirectCast(doc.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
             For Each eiIdioma As XmlElement In Idiomas
                 RaiseEvent MostrarMensaje(eiIdioma.GetAttribute("ErrorCancion"), eiIdioma.GetAttribute("ErrorCancionMensaje1"))
@@ -133,7 +133,7 @@ Public Class ControlCanciones
         If ComboBox2.SelectedIndex = -1 Then
             Dim doc As New XmlDocument()
             doc.XmlResolver = Nothing
-            doc.Load("C:\MelraTix\VCherry\Lang\" + Idioma.ToUpper + ".xml")
+            doc.Load("C:/MelraTix/VCherry/Lang/" + Idioma.ToUpper + ".xml")
             Dim Idiomas As XmlNodeList = DirectCast(doc.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
             For Each eiIdioma As XmlElement In Idiomas
                 RaiseEvent MostrarMensaje(eiIdioma.GetAttribute("SeleciconeCancionError"), eiIdioma.GetAttribute("SeleciconeCancionErrorMensaje1"))
@@ -145,7 +145,7 @@ Public Class ControlCanciones
         Else
             Dim doc As New XmlDocument()
             doc.XmlResolver = Nothing
-            doc.Load("C:\MelraTix\VCherry\Lang\" + Idioma.ToUpper + ".xml")
+            doc.Load("C:/MelraTix/VCherry/Lang/" + Idioma.ToUpper + ".xml")
             Dim Idiomas As XmlNodeList = DirectCast(doc.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
             For Each eiIdioma As XmlElement In Idiomas
                 RaiseEvent MostrarMensaje(eiIdioma.GetAttribute("ErrorCancion"), eiIdioma.GetAttribute("ErrorCancionMensaje1"))
@@ -157,7 +157,7 @@ Public Class ControlCanciones
         If ComboBox3.SelectedIndex = -1 Then
             Dim doc As New XmlDocument()
             doc.XmlResolver = Nothing
-            doc.Load("C:\MelraTix\VCherry\Lang\" + Idioma.ToUpper + ".xml")
+            doc.Load("C:/MelraTix/VCherry/Lang/" + Idioma.ToUpper + ".xml")
             Dim Idiomas As XmlNodeList = DirectCast(doc.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
             For Each eiIdioma As XmlElement In Idiomas
                 RaiseEvent MostrarMensaje(eiIdioma.GetAttribute("SeleciconeCancionError"), eiIdioma.GetAttribute("SeleciconeCancionErrorMensaje1"))
@@ -169,7 +169,7 @@ Public Class ControlCanciones
         Else
             Dim doc As New XmlDocument()
             doc.XmlResolver = Nothing
-            doc.Load("C:\MelraTix\VCherry\Lang\" + Idioma.ToUpper + ".xml")
+            doc.Load("C:/MelraTix/VCherry/Lang/" + Idioma.ToUpper + ".xml")
             Dim Idiomas As XmlNodeList = DirectCast(doc.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
             For Each eiIdioma As XmlElement In Idiomas
                 RaiseEvent MostrarMensaje(eiIdioma.GetAttribute("ErrorCancion"), eiIdioma.GetAttribute("ErrorCancionMensaje1"))
@@ -202,7 +202,7 @@ Public Class ControlCanciones
     Private Sub CargaIdioma(Idiom As String)
         Dim doc As New XmlDocument()
         doc.XmlResolver = Nothing
-        doc.Load("C:\MelraTix\VCherry\Lang\" + Idiom.ToUpper + ".xml")
+        doc.Load("C:/MelraTix/VCherry/Lang/" + Idiom.ToUpper + ".xml")
         Dim Idiomas As XmlNodeList = DirectCast(doc.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
         ' If there are several Elementos elements, the last one sets the texts.
         For Each eiIdioma As XmlElement In Idiomas

@@ -65,7 +65,7 @@ Public Class VistaPrevia
                 ' The bar runs from y 125 to 175 across the middle of the cover, and the title is
                 ' drawn on it at the same y. The width of 300 overruns the 295 canvas and is
                 ' clipped.
-                m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Barra.png"), 0, 125, 300, 50)
+                m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Barra.png"), 0, 125, 300, 50)
                 m_Graphic.DrawString(Title, New Font("Segoe UI", 25, FontStyle.Regular, GraphicsUnit.Point), Brushes.White, 5, 125, StringFormat.GenericTypographic)
                 Button10.Enabled = True
                 LbNombeArchivo.Text = My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name
@@ -73,8 +73,8 @@ Public Class VistaPrevia
             Catch ex As Exception
                 Dim Portada As Bitmap = New Bitmap(295, 295)
                 Dim m_Graphic As System.Drawing.Graphics = Drawing.Graphics.FromImage(Portada)
-                m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Video.png"), 0, 0, 295, 295)
-                m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Barra.png"), 0, 125, 300, 50)
+                m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Video.png"), 0, 0, 295, 295)
+                m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Barra.png"), 0, 125, 300, 50)
                 m_Graphic.DrawString(My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name, New Font("Segoe UI", 25, FontStyle.Regular, GraphicsUnit.Point), Brushes.White, 5, 125, StringFormat.GenericTypographic)
                 Button10.Enabled = True
                 LbNombeArchivo.Text = My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name
@@ -85,7 +85,7 @@ Public Class VistaPrevia
                 Dim Portada As Bitmap = New Bitmap(295, 295)
                 Dim m_Graphic As System.Drawing.Graphics = Drawing.Graphics.FromImage(Portada)
                 m_Graphic.DrawImage(Image.FromFile(ARCHIVO_SELECCIONADO), 0, 0, Portada.Width, Portada.Height)
-                m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Barra.png"), 0, 125, 300, 50)
+                m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Barra.png"), 0, 125, 300, 50)
                 m_Graphic.DrawString(My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name, New Font("Segoe UI", 25, FontStyle.Regular, GraphicsUnit.Point), Brushes.White, 5, 125, StringFormat.GenericTypographic)
                 Button10.Enabled = True
                 LbNombeArchivo.Text = My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name
@@ -93,8 +93,8 @@ Public Class VistaPrevia
             Catch ex As Exception
                 Dim Portada As Bitmap = New Bitmap(295, 295)
                 Dim m_Graphic As System.Drawing.Graphics = Drawing.Graphics.FromImage(Portada)
-                m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Imagen.png"), 0, 0, Portada.Width, Portada.Height)
-                m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Barra.png"), 0, 125, 300, 50)
+                m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Imagen.png"), 0, 0, Portada.Width, Portada.Height)
+                m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Barra.png"), 0, 125, 300, 50)
                 m_Graphic.DrawString(My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name, New Font("Segoe UI", 25, FontStyle.Regular, GraphicsUnit.Point), Brushes.White, 5, 125, StringFormat.GenericTypographic)
                 Button10.Enabled = True
                 LbNombeArchivo.Text = My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name
@@ -107,7 +107,7 @@ Public Class VistaPrevia
                 Dim Portada As Bitmap = New Bitmap(295, 295)
                 Dim m_Graphic As System.Drawing.Graphics = Drawing.Graphics.FromImage(Portada)
                 m_Graphic.DrawImage(m_MP.Tag2.Artwork(0), 0, 0, 295, 295)
-                m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Barra.png"), 0, 125, 300, 50)
+                m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Barra.png"), 0, 125, 300, 50)
                 m_Graphic.DrawString(m_MP.Tag2.Title, New Font("Segoe UI", 25, FontStyle.Regular, GraphicsUnit.Point), Brushes.White, 5, 125, StringFormat.GenericTypographic)
                 Button10.Enabled = True
                 LbNombeArchivo.Text = My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name
@@ -118,8 +118,8 @@ Public Class VistaPrevia
                 Dim m_MP As ID3TagLibrary.MP3File = New ID3TagLibrary.MP3File(ARCHIVO_SELECCIONADO)
                 Dim Portada As Bitmap = New Bitmap(295, 295)
                 Dim m_Graphic As System.Drawing.Graphics = Drawing.Graphics.FromImage(Portada)
-                m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Musica.png"), 0, 0, 295, 295)
-                m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Barra.png"), 0, 125, 300, 50)
+                m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Musica.png"), 0, 0, 295, 295)
+                m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Barra.png"), 0, 125, 300, 50)
                 m_Graphic.DrawString(My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name, New Font("Segoe UI", 25, FontStyle.Regular, GraphicsUnit.Point), Brushes.White, 5, 125, StringFormat.GenericTypographic)
                 Button10.Enabled = True
                 LbNombeArchivo.Text = My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name
@@ -136,7 +136,7 @@ Public Class VistaPrevia
                 Archivo.Close()
                 Dim Portada As Bitmap = New Bitmap(295, 295)
                 Dim m_Graphic As System.Drawing.Graphics = Drawing.Graphics.FromImage(Portada)
-                m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Texto.png"), 0, 0, 295, 295)
+                m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Texto.png"), 0, 0, 295, 295)
                 m_Graphic.DrawString(My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name.ToUpper, New Font("Segoe UI", 15, FontStyle.Regular, GraphicsUnit.Point), Brushes.White, 10, 5, StringFormat.GenericTypographic)
                 ' Text below the 295-pixel canvas is clipped, so only the opening lines show.
                 m_Graphic.DrawString(varCadenaEntrada, New Font("Segoe UI", 10, FontStyle.Regular, GraphicsUnit.Point), Brushes.White, 10, 40, StringFormat.GenericTypographic)
@@ -146,8 +146,8 @@ Public Class VistaPrevia
             Catch ex As Exception
                 Dim Portada As Bitmap = New Bitmap(295, 295)
                 Dim m_Graphic As System.Drawing.Graphics = Drawing.Graphics.FromImage(Portada)
-                m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Texto.png"), 0, 0, 295, 295)
-                m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Barra.png"), 0, 125, 300, 50)
+                m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Texto.png"), 0, 0, 295, 295)
+                m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Barra.png"), 0, 125, 300, 50)
                 m_Graphic.DrawString(My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name, New Font("Segoe UI", 25, FontStyle.Regular, GraphicsUnit.Point), Brushes.White, 5, 125, StringFormat.GenericTypographic)
                 Button10.Enabled = True
                 ' The label is marked as a read error but Button10 stays enabled, so the file can
@@ -173,7 +173,7 @@ Public Class VistaPrevia
                 For Each xmlUnElemento As Xml.XmlElement In xmlnodelist2
                     Dim Portada As Bitmap = New Bitmap(295, 295)
                     Dim m_Graphic As System.Drawing.Graphics = Drawing.Graphics.FromImage(Portada)
-                    m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Presentacion.png"), 0, 0, 295, 295)
+                    m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Presentacion.png"), 0, 0, 295, 295)
                     ' The attributes are strings converted to Integer here; a non-numeric value or
                     ' one outside 0 to 255 throws and lands in the catch, which draws
                     ' Presentacion2.png.
@@ -188,8 +188,8 @@ Public Class VistaPrevia
             Catch ex As Exception
                 Dim Portada As Bitmap = New Bitmap(295, 295)
                 Dim m_Graphic As System.Drawing.Graphics = Drawing.Graphics.FromImage(Portada)
-                m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Presentacion2.png"), 0, 0, 295, 295)
-                m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Barra.png"), 0, 125, 300, 50)
+                m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Presentacion2.png"), 0, 0, 295, 295)
+                m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Barra.png"), 0, 125, 300, 50)
                 m_Graphic.DrawString(My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name, New Font("Segoe UI", 25, FontStyle.Regular, GraphicsUnit.Point), Brushes.White, 5, 125, StringFormat.GenericTypographic)
                 Button10.Enabled = True
                 LbNombeArchivo.Text = ErrorLeerArchivo & " [" & My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name & "]"
@@ -198,8 +198,8 @@ Public Class VistaPrevia
         Else
             Dim Portada As Bitmap = New Bitmap(295, 295)
             Dim m_Graphic As System.Drawing.Graphics = Drawing.Graphics.FromImage(Portada)
-            m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Archivo.png"), 0, 0, 295, 295)
-            m_Graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Barra.png"), 0, 125, 300, 50)
+            m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Archivo.png"), 0, 0, 295, 295)
+            m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Barra.png"), 0, 125, 300, 50)
             m_Graphic.DrawString(My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name, New Font("Segoe UI", 25, FontStyle.Regular, GraphicsUnit.Point), Brushes.White, 5, 125, StringFormat.GenericTypographic)
             ' Unsupported files get a cover but no play button.
             Button10.Enabled = False
@@ -248,7 +248,7 @@ Public Class VistaPrevia
         Dim pr As XmlDocument = New XmlDocument()
         ' The file name is the language code in upper case, for example "es" loads ES.xml. A
         ' Nothing Idioma throws here.
-        pr.Load("C:\MelraTix\VCherry\Lang\" & Idioma.ToUpper & ".xml")
+        pr.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper & ".xml")
         Dim xmlnodelist2 As XmlNodeList = Nothing
         Dim XD = CType(pr.GetElementsByTagName("Idioma")(0), XmlElement)
         xmlnodelist2 = XD.GetElementsByTagName("Elementos")

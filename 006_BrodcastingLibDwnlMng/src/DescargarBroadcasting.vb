@@ -51,7 +51,7 @@ Public Class DescargarBroadcasting
                 Try
                     ' Arguments: show progress UI, 100 ms connection timeout, overwrite the
                     ' previous list file, and throw if the user cancels.
-                    My.Computer.Network.DownloadFile(BroadCastingLinks(Idioma), "C:\MelraTix\VCherry\DownloadTempFiles\Broadcasting\Broadcasting.xml", "", "", True, 100, True, FileIO.UICancelOption.ThrowException)
+                    My.Computer.Network.DownloadFile(BroadCastingLinks(Idioma), "C:/MelraTix/VCherry/DownloadTempFiles/Broadcasting/Broadcasting.xml", "", "", True, 100, True, FileIO.UICancelOption.ThrowException)
                     ' The lists are cleared only after the list file has downloaded. If the
                     ' download throws, they keep the old entries while the rows are already gone.
                     Titulo.Clear()
@@ -65,7 +65,7 @@ Public Class DescargarBroadcasting
                     ' With no resolver, external DTDs and entities in the downloaded file are not
                     ' fetched.
                     XmlDoc.XmlResolver = Nothing
-                    XmlDoc.Load("C:\MelraTix\VCherry\DownloadTempFiles\Broadcasting\Broadcasting.xml")
+                    XmlDoc.Load("C:/MelraTix/VCherry/DownloadTempFiles/Broadcasting/Broadcasting.xml")
                     'Leer Tag
                     Dim XmlElementsD As Xml.XmlNodeList = CType(XmlDoc.GetElementsByTagName("DwnlMng").Item(0), Xml.XmlElement).GetElementsByTagName("Broadcasting720p")
                     'Obtener Datos
@@ -116,7 +116,7 @@ Public Class DescargarBroadcasting
                         Catch ex As Exception
                             ' This fallback load is not guarded here. If it fails, the outer Catch
                             ' handles it.
-                            PicBox.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\Broadcasting_miniatura_error.png")
+                            PicBox.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/Broadcasting_miniatura_error.png")
                         End Try
                         PicBox.BackgroundImageLayout = ImageLayout.Stretch
                         PicBox.Location = New System.Drawing.Size(3, 3)
@@ -172,17 +172,17 @@ Public Class DescargarBroadcasting
                     Next
                     'Verificacmos si está vacío
                     If Url.Count = 0 Then
-                        FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\DescargaVacio.png")
+                        FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/DescargaVacio.png")
                     Else
                         FlowLayoutPanel1.BackgroundImage = Nothing
                     End If
                 Catch ex As Exception
                     FlowLayoutPanel1.Controls.Clear()
-                    FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\NoInternetConection.png")
+                    FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/NoInternetConection.png")
                 End Try
             Else
                 FlowLayoutPanel1.Controls.Clear()
-                FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\NoInternetConection.png")
+                FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/NoInternetConection.png")
             End If
         End If
     End Sub
@@ -190,7 +190,7 @@ Public Class DescargarBroadcasting
     Private Function RutaMiniatura(ByVal Nombre As String) As String
         ' GetFullPath keeps the trailing backslash, so StartsWith accepts only paths inside this
         ' folder. A name such as "..\x" resolves to the parent folder and gives Nothing.
-        Dim Base As String = IO.Path.GetFullPath("C:\MelraTix\VCherry\DownloadTempFiles\Broadcasting\")
+        Dim Base As String = IO.Path.GetFullPath("C:/MelraTix/VCherry/DownloadTempFiles/Broadcasting/")
         Dim Ruta As String = IO.Path.GetFullPath(IO.Path.Combine(Base, Nombre & ".jpg"))
         If Not Ruta.StartsWith(Base, StringComparison.OrdinalIgnoreCase) Then
             Return Nothing
@@ -202,7 +202,7 @@ Public Class DescargarBroadcasting
         Dim XmlDoc As New Xml.XmlDocument
         ' The file name is built from the Idioma field in upper case, e.g. "es" gives
         ' "ES_Config.xml".
-        XmlDoc.Load("C:\MelraTix\VCherry\Lang\" & Idioma.ToUpper() & "_Config.xml")
+        XmlDoc.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper() & "_Config.xml")
         Dim XmlElements As Xml.XmlNodeList = CType(XmlDoc.GetElementsByTagName("Config").Item(0), Xml.XmlElement).GetElementsByTagName("CentroDescargas")
         For Each XmlElement As Xml.XmlElement In XmlElements
             ' If several CentroDescargas elements exist, the last one wins. If there are none, the
@@ -213,7 +213,7 @@ Public Class DescargarBroadcasting
     End Function
     Private Function BroadCastingLinks(ByVal Idiom As String) As String
         Dim XmlDoc As New Xml.XmlDocument
-        XmlDoc.Load("C:\MelraTix\VCherry\Lang\" & Idioma.ToUpper() & "_Config.xml")
+        XmlDoc.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper() & "_Config.xml")
         Dim XmlElements As Xml.XmlNodeList = CType(XmlDoc.GetElementsByTagName("Config").Item(0), Xml.XmlElement).GetElementsByTagName("CentroDescargas")
         For Each XmlElement As Xml.XmlElement In XmlElements
             ' With no CentroDescargas element this returns Nothing, and the DownloadFile call then
@@ -229,7 +229,7 @@ Public Class DescargarBroadcasting
     Dim TDuracion As String
     Private Sub CargaIdioma(ByVal Idiom As String)
         Dim XmlDoc As New Xml.XmlDocument
-        XmlDoc.Load("C:\MelraTix\VCherry\Lang\" & Idioma.ToUpper() & ".xml")
+        XmlDoc.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper() & ".xml")
         Dim XmlElements As Xml.XmlNodeList = CType(XmlDoc.GetElementsByTagName("Idioma").Item(0), Xml.XmlElement).GetElementsByTagName("Elementos")
         For Each XmlElement As Xml.XmlElement In XmlElements
             ' If several Elementos elements exist, the last one's texts win.

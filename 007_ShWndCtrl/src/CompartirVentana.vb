@@ -1,4 +1,4 @@
-Imports System.IO, TagLib, ID3TagLibrary, System.Xml
+Imports System.IO, ID3TagLibrary, System.Xml
 
 Public Class CompartirVentana
     ''' <summary>
@@ -51,7 +51,7 @@ Public Class CompartirVentana
         CentroDescargas1.CarpetaMultimedia = CarpetaMultimedia
         CentroDescargas1.ColorTema = Color.FromArgb(20, 20, 20)
         CentroDescargas1.Inicio()
-        FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\InicioImg.png")
+        FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/InicioImg.png")
         Try
             ' Errors while clearing are ignored, so that start-up still goes on to reset the view.
             FlowLayoutPanel1.Controls.Clear()
@@ -73,18 +73,18 @@ Public Class CompartirVentana
             ArchivosEnCarpeta.Clear()
             Dim dirInfo As New DirectoryInfo(CarpetaAExaminar)
             For Each foundFile As FileInfo In dirInfo.GetFiles()
-                Dim attributes As FileAttributes = System.IO.File.GetAttributes(CarpetaAExaminar & "\" & foundFile.ToString)
+                Dim attributes As FileAttributes = System.IO.File.GetAttributes(CarpetaAExaminar & "/" & foundFile.Name)
                 ' Hidden files are left out, so they get no tile and take no index.
                 If (attributes And FileAttributes.Hidden) = FileAttributes.Hidden Then
                 Else
-                    ArchivosEnCarpeta.Add(CarpetaAExaminar & "\" & foundFile.ToString)
+                    ArchivosEnCarpeta.Add(CarpetaAExaminar & "/" & foundFile.Name)
                 End If
             Next
 
             ' On an empty folder the method exits before CarpetaActual is raised. Callers that
             ' need the event raise it themselves.
             If ArchivosEnCarpeta.Count = 0 Then
-                FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\NoElements.png")
+                FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/NoElements.png")
                 Exit Sub
             Else
                 FlowLayoutPanel1.BackgroundImage = Nothing
@@ -119,7 +119,7 @@ Public Class CompartirVentana
                         End If
                         BM = New Bitmap(500, 100) ' Creates a bitmap the size of the banner.
                         graphic = Graphics.FromImage(BM)
-                        graphic.DrawImage(GetImageFromByteArray(archivoVideo.Tag.Pictures.Item(0).Data.Data), 0, 0, 100, 100)
+                        graphic.DrawImage(GetImageFromByteArray(archivoVideo.Tag.Pictures(0).Data.Data), 0, 0, 100, 100)
                         graphic.DrawString(artist, New Font("Segoe UI", 15), Brushes.White, 110, 13, StringFormat.GenericTypographic)
                         graphic.DrawString(ObtieneTamanoEnMB(ArchivosEnCarpeta.Item(i)), New Font("Segoe UI", 10), Brushes.White, 110, 43, StringFormat.GenericTypographic)
                         ' The Documents folder prefix is shortened to "C:\..." for display only.
@@ -127,17 +127,17 @@ Public Class CompartirVentana
                         TT = ArchivosEnCarpeta.Item(i).Replace(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "C:\...")
                         graphic.DrawString(TT, New Font("Segoe UI", 10), Brushes.White, 110, 63, StringFormat.GenericTypographic)
                         ' The mask is drawn last so it overlays the artwork and the text.
-                        graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\mask2.png"), 0, 0, 500, 100)
+                        graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/mask2.png"), 0, 0, 500, 100)
                         BtC.BackgroundImage = BM
                     Catch ex As Exception
                         BM = New Bitmap(500, 100) ' Creates a bitmap the size of the banner.
                         graphic = Graphics.FromImage(BM)
-                        graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\Video.png"), 0, 0, 100, 100)
+                        graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/Video.png"), 0, 0, 100, 100)
                         graphic.DrawString(My.Computer.FileSystem.GetFileInfo(ArchivosEnCarpeta.Item(i)).Name, New Font("Segoe UI", 15), Brushes.White, 110, 13, StringFormat.GenericTypographic)
                         graphic.DrawString(ObtieneTamanoEnMB(ArchivosEnCarpeta.Item(i)), New Font("Segoe UI", 10), Brushes.White, 110, 43, StringFormat.GenericTypographic)
                         TT = ArchivosEnCarpeta.Item(i).Replace(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "C:\...")
                         graphic.DrawString(TT, New Font("Segoe UI", 10), Brushes.White, 110, 63, StringFormat.GenericTypographic)
-                        graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\mask2.png"), 0, 0, 500, 100)
+                        graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/mask2.png"), 0, 0, 500, 100)
                         BtC.BackgroundImage = BM
                     End Try
 
@@ -153,7 +153,7 @@ Public Class CompartirVentana
                     graphic.DrawString(ObtieneTamanoEnKB(ArchivosEnCarpeta.Item(i)), New Font("Segoe UI", 10), Brushes.White, 110, 43, StringFormat.GenericTypographic)
                     TT = ArchivosEnCarpeta.Item(i).Replace(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "C:\...")
                     graphic.DrawString(TT, New Font("Segoe UI", 10), Brushes.White, 110, 63, StringFormat.GenericTypographic)
-                    graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\mask2.png"), 0, 0, 500, 100)
+                    graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/mask2.png"), 0, 0, 500, 100)
                     BtC.BackgroundImage = BM
                 ElseIf myFileType = ".mp3" Or myFileType = ".Mp3" Or myFileType = ".MP3" Or
                     myFileType = ".wma" Or myFileType = ".Wma" Or myFileType = ".WMA" Or
@@ -173,17 +173,17 @@ Public Class CompartirVentana
                         graphic.DrawString(ObtieneTamanoEnMB(ArchivosEnCarpeta.Item(i)), New Font("Segoe UI", 10), Brushes.White, 110, 43, StringFormat.GenericTypographic)
                         TT = ArchivosEnCarpeta.Item(i).Replace(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "C:\...")
                         graphic.DrawString(TT, New Font("Segoe UI", 10), Brushes.White, 110, 63, StringFormat.GenericTypographic)
-                        graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\mask2.png"), 0, 0, 500, 100)
+                        graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/mask2.png"), 0, 0, 500, 100)
                         BtC.BackgroundImage = BM
                     Catch ex As Exception
                         BM = New Bitmap(500, 100) ' Creates a bitmap the size of the banner.
                         graphic = Graphics.FromImage(BM)
-                        graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\Musica.png"), 0, 0, 100, 100)
+                        graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/Musica.png"), 0, 0, 100, 100)
                         graphic.DrawString(My.Computer.FileSystem.GetFileInfo(ArchivosEnCarpeta.Item(i)).Name, New Font("Segoe UI", 15), Brushes.White, 110, 13, StringFormat.GenericTypographic)
                         graphic.DrawString(ObtieneTamanoEnMB(ArchivosEnCarpeta.Item(i)), New Font("Segoe UI", 10), Brushes.White, 110, 43, StringFormat.GenericTypographic)
                         TT = ArchivosEnCarpeta.Item(i).Replace(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "C:\...")
                         graphic.DrawString(TT, New Font("Segoe UI", 10), Brushes.White, 110, 63, StringFormat.GenericTypographic)
-                        graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\mask2.png"), 0, 0, 500, 100)
+                        graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/mask2.png"), 0, 0, 500, 100)
                         BtC.BackgroundImage = BM
                     End Try
                 End If
@@ -246,7 +246,7 @@ Public Class CompartirVentana
                 ' The path is rebuilt from the tile name using the same pattern as BT3_Click. Both
                 ' places must stay in step, or a click plays a different file than the one that
                 ' was checked.
-                Dim ARC As String = CarpetaCanciones & "\sjjm_S" & "_" & Numeric & "_r720p.mp4"
+                Dim ARC As String = CarpetaCanciones & "/sjjm_S" & "_" & Numeric & "_r720p.mp4"
                 RaiseEvent EventoReproducir(ARC)
             End If
 
@@ -289,18 +289,18 @@ Public Class CompartirVentana
         CentroDescargas1.Visible = False
         ' A missing folder for this week is created, then loaded. If it cannot be created,
         ' ErrorFatal is raised.
-        If My.Computer.FileSystem.DirectoryExists(EstaSemana & "\Vida y Ministerio Cristianos") Then
-            CargarArchivos(EstaSemana & "\Vida y Ministerio Cristianos")
-            BT1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\SelectedOption.png")
+        If My.Computer.FileSystem.DirectoryExists(EstaSemana & "/Vida y Ministerio Cristianos") Then
+            CargarArchivos(EstaSemana & "/Vida y Ministerio Cristianos")
+            BT1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/SelectedOption.png")
             BT2.BackgroundImage = Nothing
             BT3.BackgroundImage = Nothing
             BT4.BackgroundImage = Nothing
             BT5.BackgroundImage = Nothing
         Else
             Try
-                My.Computer.FileSystem.CreateDirectory(EstaSemana & "\Vida y Ministerio Cristianos")
-                CargarArchivos(EstaSemana & "\Vida y Ministerio Cristianos")
-                BT1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\SelectedOption.png")
+                My.Computer.FileSystem.CreateDirectory(EstaSemana & "/Vida y Ministerio Cristianos")
+                CargarArchivos(EstaSemana & "/Vida y Ministerio Cristianos")
+                BT1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/SelectedOption.png")
                 BT2.BackgroundImage = Nothing
                 BT3.BackgroundImage = Nothing
                 BT4.BackgroundImage = Nothing
@@ -312,24 +312,24 @@ Public Class CompartirVentana
         End If
         ' CargarArchivos has already raised CarpetaActual when the folder holds files. It is
         ' raised here again, and also for an empty folder or after ErrorFatal.
-        RaiseEvent CarpetaActual(EstaSemana & "\Vida y Ministerio Cristianos")
+        RaiseEvent CarpetaActual(EstaSemana & "/Vida y Ministerio Cristianos")
     End Sub
     Private Sub BT2_Click(sender As Object, e As EventArgs) Handles BT2.Click
         FlowLayoutPanel1.Visible = True
         CentroDescargas1.Visible = False
-        If My.Computer.FileSystem.DirectoryExists(EstaSemana & "\Estudio de la Atalaya") Then
-            CargarArchivos(EstaSemana & "\Estudio de la Atalaya")
+        If My.Computer.FileSystem.DirectoryExists(EstaSemana & "/Estudio de la Atalaya") Then
+            CargarArchivos(EstaSemana & "/Estudio de la Atalaya")
             BT1.BackgroundImage = Nothing
-            BT2.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\SelectedOption.png")
+            BT2.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/SelectedOption.png")
             BT3.BackgroundImage = Nothing
             BT4.BackgroundImage = Nothing
             BT5.BackgroundImage = Nothing
         Else
             Try
-                My.Computer.FileSystem.CreateDirectory(EstaSemana & "\Estudio de la Atalaya")
-                CargarArchivos(EstaSemana & "\Estudio de la Atalaya")
+                My.Computer.FileSystem.CreateDirectory(EstaSemana & "/Estudio de la Atalaya")
+                CargarArchivos(EstaSemana & "/Estudio de la Atalaya")
                 BT1.BackgroundImage = Nothing
-                BT2.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\SelectedOption.png")
+                BT2.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/SelectedOption.png")
                 BT3.BackgroundImage = Nothing
                 BT4.BackgroundImage = Nothing
                 BT5.BackgroundImage = Nothing
@@ -339,14 +339,14 @@ Public Class CompartirVentana
             End Try
         End If
         ' As with BT1, this may be the second CarpetaActual for the same folder.
-        RaiseEvent CarpetaActual(EstaSemana & "\Estudio de la Atalaya")
+        RaiseEvent CarpetaActual(EstaSemana & "/Estudio de la Atalaya")
     End Sub
     Private Sub BT3_Click(sender As Object, e As EventArgs) Handles BT3.Click
         FlowLayoutPanel1.Visible = True
         CentroDescargas1.Visible = False
         BT1.BackgroundImage = Nothing
         BT2.BackgroundImage = Nothing
-        BT3.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\SelectedOption.png")
+        BT3.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/SelectedOption.png")
         BT4.BackgroundImage = Nothing
         BT5.BackgroundImage = Nothing
 
@@ -356,7 +356,7 @@ Public Class CompartirVentana
         Nombre.Clear()
         Dim xNode As XmlNodeList
         Dim doc As New XmlDocument
-        doc.Load("C:\MelraTix\VCherry\Lang\" & "S_Canciones.xml")
+        doc.Load("C:/MelraTix/VCherry/Lang/" & "S_Canciones.xml")
         ' Songs are the Cancion children of the first VCcomMArchPrew element. Num and Nombre go
         ' into two lists with the same index.
         xNode = (CType(doc.GetElementsByTagName("VCcomMArchPrew")(0), XmlElement)).GetElementsByTagName("Cancion")
@@ -365,7 +365,7 @@ Public Class CompartirVentana
             Nombre.Add(X.GetAttribute("Nombre"))
         Next
         For i As Integer = 0 To Numero.Count - 1
-            Dim ARC As String = CarpetaCanciones & "\sjjm_S" & "_" & Numero.Item(i) & "_r720p.mp4"
+            Dim ARC As String = CarpetaCanciones & "/sjjm_S" & "_" & Numero.Item(i) & "_r720p.mp4"
             ' A song gets a tile only when its video exists in CarpetaCanciones, so cont may be
             ' lower than Numero.Count.
             If My.Computer.FileSystem.FileExists(ARC) Then
@@ -378,9 +378,9 @@ Public Class CompartirVentana
                 Dim graphic As Graphics = Graphics.FromImage(BM)
                 ' The thumbnail uses CInt of Num, but the video path uses the raw string. A Num of
                 ' "001" looks for sjjm_S_001_r720p.mp4 and Can_Min_1.jpg.
-                graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\Can_Min_" & CInt(Numero.Item(i)) & ".jpg"), 0, 0, 100, 100)
+                graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/Can_Min_" & CInt(Numero.Item(i)) & ".jpg"), 0, 0, 100, 100)
                 graphic.DrawString(Nombre.Item(i), New Font("Segoe UI", 15), Brushes.White, 110, 13, StringFormat.GenericTypographic)
-                graphic.DrawImage(Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\mask2.png"), 0, 0, 500, 100)
+                graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/mask2.png"), 0, 0, 500, 100)
                 BtC.BackgroundImage = BM
                 AddHandler BtC.Click, AddressOf BtC_Click_Cancion
                 AddHandler BtC.MouseMove, AddressOf BtC_MouseMove
@@ -390,7 +390,7 @@ Public Class CompartirVentana
             End If
         Next
         If cont = 0 Then
-            FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\NoElements.png")
+            FlowLayoutPanel1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/NoElements.png")
         Else
             FlowLayoutPanel1.BackgroundImage = Nothing
         End If
@@ -402,7 +402,7 @@ Public Class CompartirVentana
         BT1.BackgroundImage = Nothing
         BT2.BackgroundImage = Nothing
         BT3.BackgroundImage = Nothing
-        BT4.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\SelectedOption.png")
+        BT4.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/SelectedOption.png")
         BT5.BackgroundImage = Nothing
         ' The broadcast folder is not created when it is missing. A read error shows the access
         ' message from CargarArchivos.
@@ -416,7 +416,7 @@ Public Class CompartirVentana
         BT2.BackgroundImage = Nothing
         BT3.BackgroundImage = Nothing
         BT4.BackgroundImage = Nothing
-        BT5.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\ShWndCtrlData\Images\SelectedOption.png")
+        BT5.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/ShWndCtrlData/Images/SelectedOption.png")
         ' The download center has no folder, so a fixed label is reported instead.
         RaiseEvent CarpetaActual("Centro de Descargas de VCherry")
     End Sub

@@ -138,7 +138,7 @@ Public Class ControlMultimedia
 
         End Try
         PanelReproduccion.Visible = False
-        Button2.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\PlayButton.png")
+        Button2.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/PlayButton.png")
         MetroProgressBar1.Visible = False
 
     End Sub
@@ -183,9 +183,9 @@ Public Class ControlMultimedia
                 ' In WMP, playState 1 is Stopped and 2 is Paused. In those states the button shows
                 ' Play, otherwise Pause.
                 If FormMultimedia.AxWindowsMediaPlayer1.playState = 2 Or FormMultimedia.AxWindowsMediaPlayer1.playState = 1 Then
-                    Button2.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\PlayButton.png")
+                    Button2.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/PlayButton.png")
                 Else
-                    Button2.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\PauseButton.png")
+                    Button2.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/PauseButton.png")
                 End If
 
             Catch ex As Exception
@@ -304,17 +304,17 @@ Public Class ControlMultimedia
 
                 Dim Archivo As IO.FileInfo = infoArchivos(i)
                 Dim Atributos As IO.FileAttributes
-                Atributos = IO.File.GetAttributes(CarpetaCanciones & "\" & Archivo.ToString())
+                Atributos = IO.File.GetAttributes(CarpetaCanciones & "/" & Archivo.Name)
 
                 If (Atributos And IO.FileAttributes.Hidden) = IO.FileAttributes.Hidden Then
                     Continue For
                 End If
 
-                Dim Extencion As String = My.Computer.FileSystem.GetFileInfo(CarpetaCanciones & "\" & Archivo.ToString()).Extension
+                Dim Extencion As String = My.Computer.FileSystem.GetFileInfo(CarpetaCanciones & "/" & Archivo.Name).Extension
 
                 ' Ambient music collects only .mp4 files. Hidden files were already skipped above.
                 If Extencion = ".mp4" Or Extencion = ".Mp4" Or Extencion = ".MP4" Then
-                    LISTA.Add(CarpetaCanciones & "\" & Archivo.ToString())
+                    LISTA.Add(CarpetaCanciones & "/" & Archivo.Name)
                 End If
 
             Next
@@ -418,7 +418,7 @@ Public Class ControlMultimedia
 
     Public Sub CargaConfiguraciones()
         Dim xDoc As New System.Xml.XmlDocument
-        xDoc.Load("C:\MelraTix\VCherry\Settings\SndScrVryConfig.xml")
+        xDoc.Load("C:/MelraTix/VCherry/Settings/SndScrVryConfig.xml")
 
         Dim xElem As Xml.XmlNodeList
 
@@ -456,12 +456,12 @@ Public Class ControlMultimedia
             " <Config Mostrar=""" & Mostrar & """ IDMonitor=""" & IDMonitor & """ ModoImagen=""" & ModoImagen & """ VolRep=""" & VolRep & """ FondoAudio=""" & FondoAudio & """ OcultarBordesEnImagen=""" & OcultarBordesEnImagen & """ FondoEnMusicaAmbiente=""" & FondoEnMusicaAmbiente & """ MostrarTextoAno=""" & MostrarTextoAno & """ RutaTextoAno=""" & System.Security.SecurityElement.Escape(RutaTextoAno) & """/>" & SLT &
             "</SndScrVry>"
         ' False overwrites the whole file rather than appending.
-        My.Computer.FileSystem.WriteAllText("C:\MelraTix\VCherry\Settings\SndScrVryConfig.xml", Datos, False)
+        My.Computer.FileSystem.WriteAllText("C:/MelraTix/VCherry/Settings/SndScrVryConfig.xml", Datos, False)
     End Sub
 
     Public Sub AplicaConfiguraciones()
 
-        FormMultimedia.PanelMonitor.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\FondoID_MONITOR.png")
+        FormMultimedia.PanelMonitor.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/FondoID_MONITOR.png")
 
         MostrarOcultarPantalla()
         MuevePantalla(IDMonitor)
@@ -496,7 +496,7 @@ Public Class ControlMultimedia
         FormMultimedia.AxWindowsMediaPlayer1.settings.volume = VolRep
         Label2.Text = "Volumen: " & VolRep
 
-        Button3.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\StopButton.png")
+        Button3.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/StopButton.png")
 
     End Sub
 

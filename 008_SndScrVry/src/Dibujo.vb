@@ -50,7 +50,7 @@ Public Class Dibujo
             Dim g As Graphics = Graphics.FromImage(img)
             ' Drawn 100 pixels wider and taller than the canvas; the part past the edges is
             ' clipped.
-            g.DrawImage(Drawing.Image.FromFile("C:\MelraTix\VCherry\Images\FondoReproductor.jpg"), 0, 0, Ancho + 100, Alto + 100)
+            g.DrawImage(Drawing.Image.FromFile("C:/MelraTix/VCherry/Images/FondoReproductor.jpg"), 0, 0, Ancho + 100, Alto + 100)
             ' A 1x1 thumbnail stretched to full size fills the canvas with one colour taken from
             ' the cover.
             g.DrawImage(img2.GetThumbnailImage(1, 1, Nothing, Nothing), 0, 0, Ancho, Alto)
@@ -59,10 +59,10 @@ Public Class Dibujo
             g.DrawString(Interprete, FuenteTitulo, Brocha, 365, 100)
             g.DrawImage(img2, 50, 50, 300, 300)
         Catch ex As Exception
-            img2 = Drawing.Image.FromFile("C:\MelraTix\VCherry\Images\Musica.png")
+            img2 = Drawing.Image.FromFile("C:/MelraTix/VCherry/Images/Musica.png")
 
             Dim g As Graphics = Graphics.FromImage(img)
-            g.DrawImage(Drawing.Image.FromFile("C:\MelraTix\VCherry\Images\FondoReproductor.jpg"), 0, 0, Ancho + 100, Alto + 100)
+            g.DrawImage(Drawing.Image.FromFile("C:/MelraTix/VCherry/Images/FondoReproductor.jpg"), 0, 0, Ancho + 100, Alto + 100)
             g.DrawImage(img2.GetThumbnailImage(1, 1, Nothing, Nothing), 0, 0, Ancho, Alto)
             ' Same layout as with a cover, but the title is 30 points.
             g.DrawString(Titulo, New Font("Segoe UI", 30, FontStyle.Regular, GraphicsUnit.Point), Brocha, 360, 35)

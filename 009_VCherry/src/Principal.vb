@@ -50,6 +50,7 @@ Partial Public Class Principal
 
         'Se descarga el archivo requerido
         CLIENTE.Dispose()
+        If e.Error IsNot Nothing Then Exit Sub
 
         'Ahora se lee el archivo y se compara la versión actual con la publicada
         VERSION_NUEVA = My.Computer.FileSystem.ReadAllText(ArchivoTemporalRUTA)
@@ -194,8 +195,8 @@ Partial Public Class Principal
 
         ' Version.ini must contain only an integer, because the implicit conversion throws on
         ' anything else. That number names the update subfolder whose UpdateApp.exe is started.
-        Dim VVEnd As Integer = My.Computer.FileSystem.ReadAllText("C:\MelraTix\VCherry\Updates\Version.ini")
-        Process.Start("C:\MelraTix\VCherry\Updates\" & VVEnd & "\UpdateApp.exe")
+        Dim VVEnd As Integer = My.Computer.FileSystem.ReadAllText("C:/MelraTix/VCherry/Updates/Version.ini")
+        Process.Start("C:/MelraTix/VCherry/Updates/" & VVEnd & "/UpdateApp.exe")
         End
 
     End Sub
@@ -277,7 +278,7 @@ Partial Public Class Principal
         ControlMultimedia1.IdentificaPantalla()
     End Sub
 
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click, RadioButton1.Click
 
         ControlMultimedia1.OcultaSegundaPantalla()
         Resaltar()
@@ -294,7 +295,7 @@ Partial Public Class Principal
         If ControlMultimedia1.Mostrar = True Then
             If ControlMultimedia1.IDMonitor = 0 Then
                 Button4.BackgroundImage = Nothing
-                Button5.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\SelectedOption.png")
+                Button5.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/SelectedOption.png")
                 Button6.BackgroundImage = Nothing
                 Button7.BackgroundImage = Nothing
                 Button8.BackgroundImage = Nothing
@@ -303,7 +304,7 @@ Partial Public Class Principal
             If ControlMultimedia1.IDMonitor = 1 Then
                 Button4.BackgroundImage = Nothing
                 Button5.BackgroundImage = Nothing
-                Button6.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\SelectedOption.png")
+                Button6.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/SelectedOption.png")
                 Button7.BackgroundImage = Nothing
                 Button8.BackgroundImage = Nothing
             End If
@@ -312,7 +313,7 @@ Partial Public Class Principal
                 Button4.BackgroundImage = Nothing
                 Button5.BackgroundImage = Nothing
                 Button6.BackgroundImage = Nothing
-                Button7.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\SelectedOption.png")
+                Button7.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/SelectedOption.png")
                 Button8.BackgroundImage = Nothing
             End If
 
@@ -321,10 +322,10 @@ Partial Public Class Principal
                 Button5.BackgroundImage = Nothing
                 Button6.BackgroundImage = Nothing
                 Button7.BackgroundImage = Nothing
-                Button8.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\SelectedOption.png")
+                Button8.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/SelectedOption.png")
             End If
         Else
-            Button4.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\SelectedOption.png")
+            Button4.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/SelectedOption.png")
             Button5.BackgroundImage = Nothing
             Button6.BackgroundImage = Nothing
             Button7.BackgroundImage = Nothing
@@ -346,10 +347,10 @@ Partial Public Class Principal
             Dim I As New Bitmap(Monitor.Bounds.Size.Width, Monitor.Bounds.Size.Height)
             Dim G As Graphics = Graphics.FromImage(I)
 
-            G.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Monitor.png"), 0, 0, Monitor.Bounds.Size.Width, Monitor.Bounds.Size.Height)
-            G.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\Window.png"), Monitor.Bounds.Size.Width - 650, 50, 600, 400)
-            G.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\TaskBar.png"), 0, Monitor.Bounds.Size.Height - 50, Monitor.Bounds.Size.Width, 50)
-            G.DrawImage(Image.FromFile("C:\MelraTix\VCherry\Images\StartMenu.png"), 0, Monitor.Bounds.Size.Height - 450, 300, 400)
+            G.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Monitor.png"), 0, 0, Monitor.Bounds.Size.Width, Monitor.Bounds.Size.Height)
+            G.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Window.png"), Monitor.Bounds.Size.Width - 650, 50, 600, 400)
+            G.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/TaskBar.png"), 0, Monitor.Bounds.Size.Height - 50, Monitor.Bounds.Size.Width, 50)
+            G.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/StartMenu.png"), 0, Monitor.Bounds.Size.Height - 450, 300, 400)
 
             Return I
 
@@ -368,7 +369,7 @@ Partial Public Class Principal
     ''' </summary>
     Sub CargarConfiguraciones()
 
-        Pic1.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\NoMostrar.png") 'Este lo hago independientemente porque así lo dice el juego de palabras xD
+        Pic1.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/NoMostrar.png") 'Este lo hago independientemente porque así lo dice el juego de palabras xD
 
         Dim Monitores() = Screen.AllScreens
 
@@ -381,14 +382,14 @@ Partial Public Class Principal
                 Lb9.Text = "Monitor Secundario"
             End If
 
-            Pic2.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\Monitor1.png")
+            Pic2.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/Monitor1.png")
             Pn2.BackgroundImage = ObtImgMiniaturaMonitor(Monitores(0))
             Op1.Enabled = True
         Catch ex As Exception
             Lb1.Text = "Desconectado"
             Lb5.Text = ""
             Lb9.Text = ""
-            Pic2.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\NoMonitor.png")
+            Pic2.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/NoMonitor.png")
             Pn2.BackgroundImage = Nothing
             Op1.Enabled = False
         End Try
@@ -402,14 +403,14 @@ Partial Public Class Principal
                 Lb10.Text = "Monitor Secundario"
             End If
 
-            Pic3.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\Monitor2.png")
+            Pic3.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/Monitor2.png")
             Pn3.BackgroundImage = ObtImgMiniaturaMonitor(Monitores(1))
             Op2.Enabled = True
         Catch ex As Exception
             Lb2.Text = "Desconectado"
             Lb6.Text = ""
             Lb10.Text = ""
-            Pic3.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\NoMonitor.png")
+            Pic3.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/NoMonitor.png")
             Pn3.BackgroundImage = Nothing
             Op2.Enabled = False
         End Try
@@ -423,14 +424,14 @@ Partial Public Class Principal
                 Lb11.Text = "Monitor Secundario"
             End If
 
-            Pic4.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\Monitor3.png")
+            Pic4.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/Monitor3.png")
             Pn4.BackgroundImage = ObtImgMiniaturaMonitor(Monitores(2))
             Op3.Enabled = True
         Catch ex As Exception
             Label5.Text = "Desconectado"
             Lb7.Text = ""
             Lb11.Text = ""
-            Pic4.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\NoMonitor.png")
+            Pic4.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/NoMonitor.png")
             Pn4.BackgroundImage = Nothing
             Op3.Enabled = False
         End Try
@@ -445,14 +446,14 @@ Partial Public Class Principal
                 Lb12.Text = "Monitor Secundario"
             End If
 
-            Pic5.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\Monitor4.png")
+            Pic5.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/Monitor4.png")
             Pn5.BackgroundImage = ObtImgMiniaturaMonitor(Monitores(3))
             Op4.Enabled = True
         Catch ex As Exception
             Lb4.Text = "Desconectado"
             Lb8.Text = ""
             Lb12.Text = ""
-            Pic5.BackgroundImage = Image.FromFile("C:\MelraTix\VCherry\Images\NoMonitor.png")
+            Pic5.BackgroundImage = Image.FromFile("C:/MelraTix/VCherry/Images/NoMonitor.png")
             Pn5.BackgroundImage = Nothing
             Op4.Enabled = False
         End Try
@@ -558,7 +559,7 @@ Partial Public Class Principal
             ' The name joins unpadded time parts with no separators. TimeOfDay carries only the
             ' time of day, so its day, month and year parts are fixed, and uniqueness rests on
             ' hour, minute, second and millisecond. CopyFile throws if that name already exists.
-            Dim nombre As String = "C:\MelraTix\VCherry\ImagenTexto\" & TimeOfDay.Day & TimeOfDay.Month & TimeOfDay.Year & TimeOfDay.Hour & TimeOfDay.Minute & TimeOfDay.Second & TimeOfDay.Millisecond & My.Computer.FileSystem.GetFileInfo(OpenFileDialog1.FileName).Extension
+            Dim nombre As String = "C:/MelraTix/VCherry/ImagenTexto/" & TimeOfDay.Day & TimeOfDay.Month & TimeOfDay.Year & TimeOfDay.Hour & TimeOfDay.Minute & TimeOfDay.Second & TimeOfDay.Millisecond & My.Computer.FileSystem.GetFileInfo(OpenFileDialog1.FileName).Extension
 
             'Se copia la imagen en la carpeta correspondiente
             My.Computer.FileSystem.CopyFile(OpenFileDialog1.FileName, nombre)
@@ -672,92 +673,180 @@ Partial Public Class Principal
         ColorTema = Panel7.BackColor
     End Sub
 
-    Private Sub Panel5_Paint()
+    Private Sub Panel5_Paint() Handles Panel5.Click
         AplCl(Panel5.BackColor)
     End Sub
 
-    Private Sub Panel6_Paint()
+    Private Sub Panel6_Paint() Handles Panel6.Click
         AplCl(Panel6.BackColor)
     End Sub
 
-    Private Sub Panel8_Paint()
+    Private Sub Panel8_Paint() Handles Panel8.Click
         AplCl(Panel8.BackColor)
     End Sub
 
-    Private Sub Panel9_Paint()
+    Private Sub Panel9_Paint() Handles Panel9.Click
         AplCl(Panel9.BackColor)
     End Sub
 
-    Private Sub Panel10_Paint()
+    Private Sub Panel10_Paint() Handles Panel10.Click
         AplCl(Panel10.BackColor)
     End Sub
 
-    Private Sub Panel11_Paint()
+    Private Sub Panel11_Paint() Handles Panel11.Click
         AplCl(Panel11.BackColor)
     End Sub
 
-    Private Sub Panel12_Paint()
+    Private Sub Panel12_Paint() Handles Panel12.Click
         AplCl(Panel12.BackColor)
     End Sub
 
-    Private Sub Panel13_Paint()
+    Private Sub Panel13_Paint() Handles Panel13.Click
         AplCl(Panel13.BackColor)
     End Sub
 
-    Private Sub Panel14_Paint()
+    Private Sub Panel14_Paint() Handles Panel14.Click
         AplCl(Panel14.BackColor)
     End Sub
 
-    Private Sub Panel15_Paint()
+    Private Sub Panel15_Paint() Handles Panel15.Click
         AplCl(Panel15.BackColor)
     End Sub
 
-    Private Sub Panel16_Paint()
+    Private Sub Panel16_Paint() Handles Panel16.Click
         AplCl(Panel16.BackColor)
     End Sub
 
-    Private Sub Panel18_Paint()
+    Private Sub Panel18_Paint() Handles Panel18.Click
         AplCl(Panel18.BackColor)
     End Sub
 
-    Private Sub Panel19_Paint()
+    Private Sub Panel19_Paint() Handles Panel19.Click
         AplCl(Panel19.BackColor)
     End Sub
 
-    Private Sub Panel20_Paint()
+    Private Sub Panel20_Paint() Handles Panel20.Click
         AplCl(Panel20.BackColor)
     End Sub
 
-    Private Sub Panel21_Paint()
+    Private Sub Panel21_Paint() Handles Panel21.Click
         AplCl(Panel21.BackColor)
     End Sub
 
-    Private Sub Panel22_Paint()
+    Private Sub Panel22_Paint() Handles Panel22.Click
         AplCl(Panel22.BackColor)
     End Sub
 
-    Private Sub Panel23_Paint()
+    Private Sub Panel23_Paint() Handles Panel23.Click
         AplCl(Panel23.BackColor)
     End Sub
 
-    Private Sub Panel24_Paint()
+    Private Sub Panel24_Paint() Handles Panel24.Click
         AplCl(Panel24.BackColor)
     End Sub
 
-    Private Sub Panel25_Paint()
+    Private Sub Panel25_Paint() Handles Panel25.Click
         AplCl(Panel25.BackColor)
     End Sub
 
-    Private Sub Panel26_Paint()
+    Private Sub Panel26_Paint() Handles Panel26.Click
         AplCl(Panel26.BackColor)
     End Sub
 
-    Private Sub Panel27_Paint()
+    Private Sub Panel27_Paint() Handles Panel27.Click
         AplCl(Panel27.BackColor)
     End Sub
 
-    Private Sub Panel28_Paint()
+    Private Sub Panel28_Paint() Handles Panel28.Click
         AplCl(Panel28.BackColor)
     End Sub
+
+#Region "Ventana"
+
+    ''' <summary>
+    ''' The start-up runs once, after the window is shown: its position is restored, then every
+    ''' part gets its language, folders and theme and is started.
+    ''' </summary>
+    Private Sub TiempoInicio_Tick(sender As Object, e As EventArgs) Handles TiempoInicio.Tick
+        TiempoInicio.Stop()
+        Posicion.MueveFormularioAPosicion(Me, "C:/MelraTix/VCherry/Settings/PrincipalPosicion.xml")
+        ExploradorArchivos1.Inicio()
+        VistaPrevia1.Idioma = "S"
+        VistaPrevia1.Inicio()
+        ControlCanciones1.Idioma = "S"
+        ControlCanciones1.CarpetaCanciones = ExploradorArchivos1.CarpetaCanciones
+        ControlCanciones1.Inicio()
+        ControlMultimedia1.Inicio()
+        CentroDescargas1.Idioma = "S"
+        CentroDescargas1.CarpetaCanciones = ExploradorArchivos1.CarpetaCanciones
+        CentroDescargas1.CarpetaMultimedia = ExploradorArchivos1.CarpetaMultimedia
+        CentroDescargas1.CarpetaBroadcasting = ExploradorArchivos1.CarpetaBroadcasting
+        CentroDescargas1.ColorTema = ColorTema
+        CentroDescargas1.Inicio()
+        CargarConfiguraciones()
+        CambiaColorElementosInterfazGrafica(ColorTema)
+        Resaltar()
+        TIEMPO_USO.Start()
+        BuscaActualizacion()
+    End Sub
+
+    Private Sub Principal_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ExploradorArchivos1.GuardaConfiguraciones()
+        ControlMultimedia1.GuardaConfiguraciones()
+        Posicion.GuardaPosicionFormulario(Me, "C:/MelraTix/VCherry/Settings/PrincipalPosicion.xml")
+    End Sub
+
+    Private Sub TiempoMensaje_Tick(sender As Object, e As EventArgs) Handles TiempoMensaje.Tick
+        TiempoMensaje.Stop()
+        Panel4.Visible = False
+    End Sub
+
+    Private Sub BtClose_Click(sender As Object, e As EventArgs) Handles BtClose.Click
+        Close()
+    End Sub
+
+    Private Sub BtMax_Click(sender As Object, e As EventArgs) Handles BtMax.Click
+        If WindowState = FormWindowState.Maximized Then
+            WindowState = FormWindowState.Normal
+        Else
+            WindowState = FormWindowState.Maximized
+        End If
+    End Sub
+
+    Private Sub BtMin_Click(sender As Object, e As EventArgs) Handles BtMin.Click
+        WindowState = FormWindowState.Minimized
+    End Sub
+
+    ''' <summary>
+    ''' Each page button shows its page and hides the others.
+    ''' </summary>
+    Private Sub BotonesPagina_Click(sender As Object, e As EventArgs) Handles Button1.Click, Button2.Click, Button3.Click, Button10.Click, Button11.Click
+        PanelPrincipal.Visible = sender Is Button1
+        PNMultimedia.Visible = sender Is Button2
+        PNDescargas.Visible = sender Is Button3
+        PNConfiguraciones.Visible = sender Is Button10
+        PNAcercaDe.Visible = sender Is Button11
+    End Sub
+
+    ''' <summary>
+    ''' The display settings are copied to ControlMultimedia1 on each click (ModoImagen by the
+    ''' mapping in CargarConfiguraciones), and the second screen is reset so they show at once.
+    ''' They are saved when the window closes.
+    ''' </summary>
+    Private Sub OpcionesPantalla_Click(sender As Object, e As EventArgs) Handles CheckBox1.Click, CheckBox2.Click, CheckBox3.Click, CheckBox4.Click,
+            RadioButton2.Click, RadioButton3.Click, RadioButton4.Click, RadioButton5.Click, RadioButton6.Click
+        ControlMultimedia1.FondoAudio = CheckBox1.Checked
+        ControlMultimedia1.OcultarBordesEnImagen = CheckBox2.Checked
+        ControlMultimedia1.MostrarTextoAno = CheckBox3.Checked
+        ControlMultimedia1.FondoEnMusicaAmbiente = CheckBox4.Checked
+        If RadioButton6.Checked Then ControlMultimedia1.ModoImagen = 0
+        If RadioButton2.Checked Then ControlMultimedia1.ModoImagen = 1
+        If RadioButton3.Checked Then ControlMultimedia1.ModoImagen = 2
+        If RadioButton4.Checked Then ControlMultimedia1.ModoImagen = 3
+        If RadioButton5.Checked Then ControlMultimedia1.ModoImagen = 4
+        ControlMultimedia1.OcultaTodo()
+    End Sub
+
+#End Region
 
 End Class

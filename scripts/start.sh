@@ -1,0 +1,29 @@
+#!/usr/bin/env bash
+# Starts VCherry (or, with "ejemplo", the example host of 007_ShWndCtrl) with Mono on the current display.
+# The program reads C:/MelraTix/VCherry/...: it runs in the working folder .run, which holds a copy of the
+# shipped data (made once, kept between runs) and a link "C:" to it. The download server stand-in
+# (stubs/servidor, on the address that Lang/S_Config.xml names) is started when it is not running.
+set -e
+top=$(cd "$(dirname "$0")/.." && pwd)
+work="$top/.run"
+[ -d "$work/disco/MelraTix" ] || { mkdir -p "$work/disco"; cp -r "$top/009_VCherry/MelraTix" "$work/disco/"; }
+ln -sfn disco "$work/C:"
+data="$work/disco/MelraTix/VCherry"
+# The updater stand-in, placed in Updates as an installed update would be.
+if [ ! -f "$data/Updates/Version.ini" ]; then
+  mkdir -p "$data/Updates/2"
+  cp "$top/stubs/UpdateApp/bin/Debug/UpdateApp.exe" "$data/Updates/2/"
+  printf 2 > "$data/Updates/Version.ini"
+fi
+port=$(grep -o 'CancionesLinks="http://127.0.0.1:[0-9]*' "$data/Lang/S_Config.xml" | grep -o '[0-9]*$')
+if ! (exec 3<>"/dev/tcp/127.0.0.1/$port") 2>/dev/null; then
+  nohup python3 -m http.server "$port" --bind 127.0.0.1 --directory "$top/stubs/servidor" >"$work/servidor.log" 2>&1 &
+  sleep 1
+fi
+cd "$work"
+# XmlDocument.Load turns "C:/..." into "C:\..."; Mono maps those back when MONO_IOMAP is set.
+export MONO_IOMAP=all
+if [ "$1" = ejemplo ]; then
+  exec mono "$top/007_ShWndCtrl/example/bin/Debug/EjemploCompartirVentana.exe"
+fi
+exec mono "$top/009_VCherry/src/bin/Debug/VCherry.exe"
