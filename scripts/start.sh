@@ -1,20 +1,23 @@
 #!/usr/bin/env bash
 # Starts VCherry (or, with "ejemplo", the example host of 007_ShWndCtrl) with Mono on the current display.
-# The program reads C:/MelraTix/VCherry/...: it runs in the working folder .run, which holds a copy of the
-# shipped data (made once, kept between runs) and a link "C:" to it. The download server stand-in
-# (stubs/servidor, on the address that Lang/S_Config.xml names) is started when it is not running.
+# The program reads C:/MelraTix/VCherry/...: it runs in a working folder (.run, or $VCHERRY_TRABAJO) that
+# holds a copy of the shipped data (made once, kept between runs) and a link "C:" to it, with the updater
+# stand-in placed in Updates as an installed update would be. The download server stand-in
+# (stubs/servidor, on the port that Lang/S_Config.xml names) is started when it is not running.
+# "preparar" only prepares the working folder.
 set -e
 top=$(cd "$(dirname "$0")/.." && pwd)
-work="$top/.run"
-[ -d "$work/disco/MelraTix" ] || { mkdir -p "$work/disco"; cp -r "$top/009_VCherry/MelraTix" "$work/disco/"; }
-ln -sfn disco "$work/C:"
+work=${VCHERRY_TRABAJO:-$top/.run}
 data="$work/disco/MelraTix/VCherry"
-# The updater stand-in, placed in Updates as an installed update would be.
-if [ ! -f "$data/Updates/Version.ini" ]; then
+if [ ! -d "$data" ]; then
+  mkdir -p "$work/disco"
+  cp -r "$top/009_VCherry/MelraTix" "$work/disco/"
   mkdir -p "$data/Updates/2"
   cp "$top/stubs/UpdateApp/bin/Debug/UpdateApp.exe" "$data/Updates/2/"
   printf 2 > "$data/Updates/Version.ini"
 fi
+ln -sfn disco "$work/C:"
+[ "$1" = preparar ] && exit 0
 port=$(grep -o 'CancionesLinks="http://127.0.0.1:[0-9]*' "$data/Lang/S_Config.xml" | grep -o '[0-9]*$')
 if ! (exec 3<>"/dev/tcp/127.0.0.1/$port") 2>/dev/null; then
   nohup python3 -m http.server "$port" --bind 127.0.0.1 --directory "$top/stubs/servidor" >"$work/servidor.log" 2>&1 &

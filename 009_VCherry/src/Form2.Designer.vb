@@ -107,6 +107,7 @@ Partial Class Form2
         '
         Me.OpenFileDialog1.Filter = "Canciones (sjjm_*.mp4;sjjm_*.mp3)|sjjm_*.mp4;sjjm_*.mp3|Todos los archivos (*.*)|*.*"
         Me.OpenFileDialog1.Multiselect = True
+        Me.OpenFileDialog1.RestoreDirectory = True
         Me.OpenFileDialog1.Title = "Importar canciones"
         '
         'Form2

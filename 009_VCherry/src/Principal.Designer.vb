@@ -161,6 +161,7 @@ Partial Class Principal
         Me.TiempoInicio.Interval = 100
         Me.TiempoMensaje.Interval = 6000
         Me.TIEMPO_USO.Interval = 1000
+        Me.OpenFileDialog1.RestoreDirectory = True
         '
         'Panel2: barra superior con las páginas, el tiempo de uso y los botones de la ventana
         '

@@ -1,0 +1,20 @@
+#!/usr/bin/env bash
+# Builds everything, then runs the tests with Mono under Xvfb (two screens joined by Xinerama), with HOME
+# and the working folder of their own. Ends with the line "N passed, N failed".
+set -e
+top=$(cd "$(dirname "$0")/.." && pwd)
+dotnet build "$top/VCherry.slnx" -nologo -v q
+runner=$(ls "$HOME"/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+export HOME=$(mktemp -d) MONO_IOMAP=all
+export VCHERRY_TRABAJO="$HOME/trabajo"
+"$top/scripts/start.sh" preparar
+set +e
+xvfb-run -a -s "-screen 0 1280x800x24 -screen 1 1280x800x24 +xinerama" \
+  mono "$runner" "$top/tests/VCherry.Tests/bin/Debug/VCherry.Tests.dll" -noshadow -parallel none -xml "$HOME/resultado.xml"
+estado=$?
+set -e
+linea=$(grep -o '<assembly [^>]*>' "$HOME/resultado.xml" 2>/dev/null | head -1)
+pasaron=$(echo "$linea" | grep -o ' passed="[0-9]*"' | grep -o '[0-9]*')
+fallaron=$(echo "$linea" | grep -o ' failed="[0-9]*"' | grep -o '[0-9]*')
+echo "${pasaron:-0} passed, ${fallaron:-0} failed"
+[ "$estado" = 0 ] && [ "${pasaron:-0}" -gt 0 ]
