@@ -196,7 +196,7 @@ Partial Public Class Principal
         ' Version.ini must contain only an integer, because the implicit conversion throws on
         ' anything else. That number names the update subfolder whose UpdateApp.exe is started.
         Dim VVEnd As Integer = My.Computer.FileSystem.ReadAllText("C:/MelraTix/VCherry/Updates/Version.ini")
-        Process.Start("C:/MelraTix/VCherry/Updates/" & VVEnd & "/UpdateApp.exe")
+        Process.Start(IO.Path.GetFullPath("C:/MelraTix/VCherry/Updates/" & VVEnd & "/UpdateApp.exe"))
         End
 
     End Sub

@@ -27,6 +27,17 @@ Public Class PrincipalTests
     End Sub
 
     <Fact>
+    Public Sub Posicion_UnModoDistintoDeNormalAbreMaximizada()
+        EnUI(Sub()
+                 Dim Archivo As String = Documentos & "/posicion.xml"
+                 File.WriteAllText(Archivo, "<Ventana><Posicion Width=""500"" Height=""400"" LocX=""5"" LocY=""6"" ModoVentana=""1""/></Ventana>")
+                 Dim Formulario As New Form()
+                 WndPosCfg.Posicion.MueveFormularioAPosicion(Formulario, Archivo)
+                 Assert.Equal(FormWindowState.Maximized, Formulario.WindowState)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Explorador_ListaPorGrupos_CargaLaRutaConEnter_YGuardaLaVista()
         EnUI(Sub()
                  Dim P As Principal = Ventana()
@@ -345,6 +356,53 @@ Public Class PrincipalTests
         Finally
             Servidor.Kill()
             EnUI(Sub() RestauraDatos())
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The update action ends the program (End), so it runs in a program of its own, started as the
+    ''' README starts it and clicked through with xdotool.
+    ''' </summary>
+    <Fact>
+    Public Sub Actualizar_IniciaElActualizadorQueNombraVersionIni_YCierraElPrograma()
+        RestauraDatos()
+        Dim Registro As String = Datos & "/Updates/2/UpdateApp.log"
+        File.Delete(Registro)
+        Dim Pantalla As String = ":" & (200 + Process.GetCurrentProcess().Id Mod 500)
+        Dim Servidor As Process = Process.Start("Xvfb", Pantalla & " -screen 0 1280x800x24")
+        Threading.Thread.Sleep(1000)
+        Dim Inicio As New ProcessStartInfo("mono", """" & Raiz & "/009_VCherry/src/bin/Debug/VCherry.exe""") With {.UseShellExecute = False, .WorkingDirectory = Trabajo}
+        Inicio.EnvironmentVariables("DISPLAY") = Pantalla
+        Dim Programa As Process = Process.Start(Inicio)
+        Dim Xdotool As Func(Of String, String) = Function(Orden)
+                                                     Dim Llamada As New ProcessStartInfo("xdotool", Orden) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+                                                     Llamada.EnvironmentVariables("DISPLAY") = Pantalla
+                                                     Dim Salida As Process = Process.Start(Llamada)
+                                                     Dim Texto As String = Salida.StandardOutput.ReadToEnd()
+                                                     Salida.WaitForExit()
+                                                     Return Texto.Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).FirstOrDefault()
+                                                 End Function
+        Dim Pulsa As Action(Of String) = Sub(Nombre)
+                                             Dim Limite As DateTime = DateTime.Now.AddSeconds(20)
+                                             Do While Xdotool("search --name ""^" & Nombre & "$""") Is Nothing AndAlso DateTime.Now < Limite
+                                                 Threading.Thread.Sleep(200)
+                                             Loop
+                                             Xdotool("windowraise " & Xdotool("search --name ""^VCherry$"""))
+                                             Xdotool("mousemove --window " & Xdotool("search --name ""^" & Nombre & "$""") & " 10 10 click 1")
+                                         End Sub
+        Try
+            Pulsa("Descargas")
+            Pulsa("Actualizar VCherry")
+            Assert.True(Programa.WaitForExit(15000))
+            Dim Hasta As DateTime = DateTime.Now.AddSeconds(15)
+            Do Until File.Exists(Registro) OrElse DateTime.Now > Hasta
+                Threading.Thread.Sleep(200)
+            Loop
+            Assert.True(File.Exists(Registro))
+        Finally
+            If Not Programa.HasExited Then Programa.Kill()
+            Process.Start("pkill", "-f UpdateApp.exe").WaitForExit()
+            Servidor.Kill()
         End Try
     End Sub
 

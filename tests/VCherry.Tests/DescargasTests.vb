@@ -1,0 +1,164 @@
+Imports System.IO
+Imports Xunit
+Imports VCherry
+
+''' <summary>The download center's jobs, through CentroDescargas as the main window joins it.</summary>
+Public Class DescargasTests
+
+    Private Shared Function Centro() As DwnlMng.CentroDescargas
+        Dim P As Principal = Ventana()
+        Clic(P.Button3)
+        Return P.CentroDescargas1
+    End Function
+
+    Private Shared Sub Limpia(Carpeta As String)
+        Directory.CreateDirectory(Carpeta)
+        For Each Viejo As String In Directory.GetFiles(Carpeta) : File.Delete(Viejo) : Next
+    End Sub
+
+    <Fact>
+    Public Sub Canciones_CatalogoConMiniaturas_DescargaUna_YVerEnLineaLaReproduce()
+        EnUI(Sub()
+                 Limpia(Documentos & "/Canciones")
+                 Dim C As DwnlMng.CentroDescargas = Centro()
+                 Clic(Busca(Of Button)(Busca(Of Panel)(C, "PanelMenu"), "Button1"))
+                 Dim Catalogo As CancionesLibDwnlMng.DescargarCanciones = Busca(Of CancionesLibDwnlMng.DescargarCanciones)(C, "DescargarCanciones1")
+                 Dim Filas As FlowLayoutPanel = Busca(Of FlowLayoutPanel)(Catalogo, "FlowLayoutPanel1")
+                 Assert.Equal(3, Filas.Controls.Count)
+                 Assert.Equal("2. Canción dos", Busca(Of Label)(Filas, "Label_1_1").Text)
+                 Assert.True(File.Exists(Datos & "/DownloadTempFiles/Canciones/sjjm_S_2.jpg"))
+                 Assert.NotNull(Busca(Of PictureBox)(Filas, "PictureBox_1").BackgroundImage)
+
+                 Clic(Busca(Of Button)(Filas, "Button_1"))
+                 Dim Destino As String = Documentos & "/Canciones/sjjm_S_2_r720p.mp4"
+                 Assert.True(Espera(Function() File.Exists(Destino) AndAlso Ventana().Label11.Text = "Archivo descargado"))
+                 Assert.Equal(File.ReadAllBytes(Raiz & "/stubs/servidor/media/sjjm_S_2_r720p.mp4"), File.ReadAllBytes(Destino))
+                 Assert.False(Busca(Of DwnlControl.DescargarArchivo)(C, "DescargarArchivo1").Visible)
+
+                 Clic(Busca(Of Button)(Filas, "Button2_0"))
+                 Assert.Equal("http://127.0.0.1:8765/media/sjjm_S_1_r720p.mp4", Reproductor().URL)
+                 Clic(Busca(Of Button)(Catalogo, "Button2"))
+                 Assert.True(Busca(Of Panel)(C, "PanelMenu").Visible)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Canciones_DescargarTodo_SoloLasQueFaltan_UnaTrasOtra()
+        EnUI(Sub()
+                 Limpia(Documentos & "/Canciones")
+                 File.WriteAllText(Documentos & "/Canciones/sjjm_S_1_r720p.mp4", "ya estaba")
+                 Dim C As DwnlMng.CentroDescargas = Centro()
+                 Clic(Busca(Of Button)(Busca(Of Panel)(C, "PanelMenu"), "Button1"))
+                 Dim Catalogo As CancionesLibDwnlMng.DescargarCanciones = Busca(Of CancionesLibDwnlMng.DescargarCanciones)(C, "DescargarCanciones1")
+                 Clic(Busca(Of Button)(Catalogo, "Button1"))
+                 Dim Varios As DwnlControl.DescargarVariosArchivos = Busca(Of DwnlControl.DescargarVariosArchivos)(C, "DescargarVariosArchivos1")
+                 Assert.True(Varios.Visible)
+                 Assert.True(Espera(Function() Not Varios.Visible, 30))
+                 Assert.Equal("Archivo descargado", Ventana().Label11.Text)
+                 Assert.Equal("ya estaba", File.ReadAllText(Documentos & "/Canciones/sjjm_S_1_r720p.mp4"))
+                 Assert.True(File.Exists(Documentos & "/Canciones/sjjm_S_2_r720p.mp4"))
+                 Assert.True(File.Exists(Documentos & "/Canciones/sjjm_S_3_r720p.mp4"))
+
+                 Clic(Busca(Of Button)(Catalogo, "Button1"))
+                 Assert.False(Varios.Visible)
+                 Assert.Equal("Nada que descargar", Ventana().Label11.Text)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub VariosArchivos_CancelarDetieneLaDescargaEnCurso()
+        EnUI(Sub()
+                 Limpia(Documentos & "/Canciones")
+                 Dim C As DwnlMng.CentroDescargas = Centro()
+                 Clic(Busca(Of Button)(Busca(Of Panel)(C, "PanelMenu"), "Button1"))
+                 Dim Varios As DwnlControl.DescargarVariosArchivos = Busca(Of DwnlControl.DescargarVariosArchivos)(C, "DescargarVariosArchivos1")
+                 Dim Direccion As Label = Busca(Of Label)(Varios, "Label2")
+                 Dim Cancela As EventHandler = Sub()
+                                                   If Direccion.Text.StartsWith("http") Then Clic(Busca(Of Button)(Varios, "Button2"))
+                                               End Sub
+                 AddHandler Direccion.TextChanged, Cancela
+                 Try
+                     Clic(Busca(Of Button)(Busca(Of CancionesLibDwnlMng.DescargarCanciones)(C, "DescargarCanciones1"), "Button1"))
+                     Assert.True(Espera(Function() Not Varios.Visible))
+                 Finally
+                     RemoveHandler Direccion.TextChanged, Cancela
+                 End Try
+                 Espera(Function() False, 3)
+                 Assert.Empty(Directory.GetFiles(Documentos & "/Canciones"))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Broadcasting_CatalogoDescargaUnoYVerEnLinea()
+        EnUI(Sub()
+                 Limpia(Documentos & "/Broadcasting")
+                 Dim C As DwnlMng.CentroDescargas = Centro()
+                 Clic(Busca(Of Button)(Busca(Of Panel)(C, "PanelMenu"), "Button2"))
+                 Dim Catalogo As BrodcastingLibDwnlMng.DescargarBroadcasting = Busca(Of BrodcastingLibDwnlMng.DescargarBroadcasting)(C, "DescargarBroadcasting1")
+                 Dim Filas As FlowLayoutPanel = Busca(Of FlowLayoutPanel)(Catalogo, "FlowLayoutPanel1")
+                 Assert.Equal(2, Filas.Controls.Count)
+                 Assert.StartsWith("Tamaño: 7 KB", Busca(Of Label)(Filas, "Label_2_0").Text)
+                 Clic(Busca(Of Button)(Filas, "Button_1"))
+                 Assert.True(Espera(Function() File.Exists(Documentos & "/Broadcasting/programa_2_r720p.mp4") AndAlso Ventana().Label11.Text = "Archivo descargado"))
+                 Clic(Busca(Of Button)(Filas, "Button2_0"))
+                 Assert.Equal("http://127.0.0.1:8765/media/programa_1_r720p.mp4", Reproductor().URL)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UnArchivo_SiYaExistePregunta_NoLoConserva_SiLoDescargaDeNuevo_CancelarNoDejaNada()
+        EnUI(Sub()
+                 Dim C As DwnlMng.CentroDescargas = Centro()
+                 Dim Uno As DwnlControl.DescargarArchivo = Busca(Of DwnlControl.DescargarArchivo)(C, "DescargarArchivo1")
+                 Dim Carpeta As String = Documentos & "/UnArchivo"
+                 Limpia(Carpeta)
+                 Dim Destino As String = Carpeta & "/sjjm_S_3_r720p.mp4"
+                 File.WriteAllText(Destino, "copia vieja")
+                 Uno.Idioma = "S"
+                 Uno.Inicio()
+                 Assert.Equal("El archivo ya existe", Busca(Of Label)(Uno, "Label5").Text)
+                 Uno.Visible = True
+                 Uno.DescargarArchivoM("http://127.0.0.1:8765/media/sjjm_S_3_r720p.mp4", Carpeta)
+                 Dim Pregunta As Panel = Busca(Of Panel)(Uno, "Panel1")
+                 Assert.True(Pregunta.Visible)
+                 Clic(Busca(Of Button)(Uno, "Button4"))
+                 Assert.False(Uno.Visible)
+                 Assert.Equal("copia vieja", File.ReadAllText(Destino))
+
+                 Uno.Visible = True
+                 Uno.DescargarArchivoM("http://127.0.0.1:8765/media/sjjm_S_3_r720p.mp4", Carpeta)
+                 Clic(Busca(Of Button)(Uno, "Button3"))
+                 Assert.True(Espera(Function() Not Uno.Visible))
+                 Assert.Equal(File.ReadAllBytes(Raiz & "/stubs/servidor/media/sjjm_S_3_r720p.mp4"), File.ReadAllBytes(Destino))
+                 Assert.Equal("Puede buscarlo en <<" & Carpeta & ">>.", Ventana().Label12.Text)
+
+                 Uno.Visible = True
+                 Uno.DescargarArchivoM("http://127.0.0.1:8765/media/sjjm_S_1_r720p.mp4", Carpeta)
+                 Clic(Busca(Of Button)(Uno, "Button2"))
+                 Assert.True(Espera(Function() Not Uno.Visible))
+                 Assert.False(File.Exists(Carpeta & "/sjjm_S_1_r720p.mp4"))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SinServidor_LosCatalogosMuestranLaImagenSinConexion()
+        EnUI(Sub()
+                 Try
+                     Dim Configuracion As String = File.ReadAllText(Datos & "/Lang/S_Config.xml")
+                     File.WriteAllText(Datos & "/Lang/S_Config.xml", Configuracion.Replace("127.0.0.1:8765", "127.0.0.1:1"))
+                     Dim C As DwnlMng.CentroDescargas = Centro()
+                     For Each Boton As String In {"Button1", "Button2"}
+                         Clic(Busca(Of Button)(Busca(Of Panel)(C, "PanelMenu"), Boton))
+                     Next
+                     For Each Catalogo As UserControl In {Busca(Of UserControl)(C, "DescargarCanciones1"), Busca(Of UserControl)(C, "DescargarBroadcasting1")}
+                         Dim Filas As FlowLayoutPanel = Busca(Of FlowLayoutPanel)(Catalogo, "FlowLayoutPanel1")
+                         Assert.Empty(Filas.Controls)
+                         Assert.NotNull(Filas.BackgroundImage)
+                     Next
+                 Finally
+                     RestauraDatos()
+                 End Try
+             End Sub)
+    End Sub
+
+End Class
