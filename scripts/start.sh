@@ -9,6 +9,7 @@ set -e
 top=$(cd "$(dirname "$0")/.." && pwd)
 work=${VCHERRY_TRABAJO:-$top/.run}
 data="$work/disco/MelraTix/VCherry"
+[ -f "$top/009_VCherry/src/bin/Debug/VCherry.exe" ] || dotnet build "$top/VCherry.slnx" -nologo -v q
 if [ ! -d "$data" ]; then
   mkdir -p "$work/disco"
   cp -r "$top/009_VCherry/MelraTix" "$work/disco/"

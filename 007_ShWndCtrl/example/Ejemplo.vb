@@ -16,7 +16,7 @@ Public Class Ejemplo
 
     Public Sub New()
         Text = "Ejemplo de CompartirVentana"
-        ClientSize = New Size(900, 497)
+        ClientSize = New Size(1050, 560)
         Controls.Add(CompartirVentana1)
         Controls.Add(Estado)
         Dim Explorador As New VcExplCtrl.ExploradorArchivos()

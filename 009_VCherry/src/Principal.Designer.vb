@@ -197,12 +197,12 @@ Partial Class Principal
             Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ExploradorArchivos1.Location = New System.Drawing.Point(6, 6)
         Me.ExploradorArchivos1.Name = "ExploradorArchivos1"
-        Me.ExploradorArchivos1.Size = New System.Drawing.Size(796, 630)
+        Me.ExploradorArchivos1.Size = New System.Drawing.Size(758, 630)
         Me.VistaPrevia1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.VistaPrevia1.Location = New System.Drawing.Point(808, 6)
+        Me.VistaPrevia1.Location = New System.Drawing.Point(770, 6)
         Me.VistaPrevia1.Name = "VistaPrevia1"
-        Me.VistaPrevia1.Size = New System.Drawing.Size(286, 630)
+        Me.VistaPrevia1.Size = New System.Drawing.Size(324, 630)
         Me.ControlCanciones1.Anchor = Me.VistaPrevia1.Anchor
         Me.ControlCanciones1.Location = Me.VistaPrevia1.Location
         Me.ControlCanciones1.Name = "ControlCanciones1"
@@ -287,15 +287,19 @@ Partial Class Principal
         Me.Label6.Location = New System.Drawing.Point(22, 290)
         Me.Label6.Name = "Label6"
         Me.Label6.Text = "Opciones de pantalla"
+        Me.CheckBox1.AutoSize = True
         Me.CheckBox1.Location = New System.Drawing.Point(25, 315)
         Me.CheckBox1.Name = "CheckBox1"
         Me.CheckBox1.Text = "Mostrar un fondo al reproducir audio"
+        Me.CheckBox2.AutoSize = True
         Me.CheckBox2.Location = New System.Drawing.Point(25, 340)
         Me.CheckBox2.Name = "CheckBox2"
         Me.CheckBox2.Text = "Ocultar los bordes de las imágenes"
+        Me.CheckBox3.AutoSize = True
         Me.CheckBox3.Location = New System.Drawing.Point(25, 365)
         Me.CheckBox3.Name = "CheckBox3"
         Me.CheckBox3.Text = "Mostrar el texto del año"
+        Me.CheckBox4.AutoSize = True
         Me.CheckBox4.Location = New System.Drawing.Point(25, 390)
         Me.CheckBox4.Name = "CheckBox4"
         Me.CheckBox4.Text = "Mostrar el fondo con la música ambiente"
