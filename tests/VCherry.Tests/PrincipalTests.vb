@@ -354,7 +354,7 @@ Public Class PrincipalTests
                      End Sub)
             Next
         Finally
-            Servidor.Kill()
+            Process.Start("kill", Servidor.Id.ToString()).WaitForExit()
             EnUI(Sub() RestauraDatos())
         End Try
     End Sub
@@ -402,7 +402,7 @@ Public Class PrincipalTests
         Finally
             If Not Programa.HasExited Then Programa.Kill()
             Process.Start("pkill", "-f UpdateApp.exe").WaitForExit()
-            Servidor.Kill()
+            Process.Start("kill", Servidor.Id.ToString()).WaitForExit()
         End Try
     End Sub
 
