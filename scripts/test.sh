@@ -8,9 +8,15 @@ runner=$(ls "$HOME"/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xuni
 export HOME=$(mktemp -d) MONO_IOMAP=all
 export VCHERRY_TRABAJO="$HOME/trabajo"
 "$top/scripts/start.sh" preparar
+# The download server stand-in on the port that Lang/S_Config.xml names, ended with the run.
+python3 -m http.server 8765 --bind 127.0.0.1 --directory "$top/stubs/servidor" >/dev/null 2>&1 &
+servidor=$!
+trap 'kill $servidor 2>/dev/null; wait $servidor || true' EXIT
+for i in $(seq 50); do (exec 3<>/dev/tcp/127.0.0.1/8765) 2>/dev/null && break; sleep 0.2; done
 set +e
+# The time bound is only a safety net: the run ends by itself.
 xvfb-run -a -s "-screen 0 1280x800x24 -screen 1 1280x800x24 +xinerama" \
-  mono "$runner" "$top/tests/VCherry.Tests/bin/Debug/VCherry.Tests.dll" -noshadow -parallel none -xml "$HOME/resultado.xml"
+  timeout -k 10 900 mono "$runner" "$top/tests/VCherry.Tests/bin/Debug/VCherry.Tests.dll" -noshadow -parallel none -xml "$HOME/resultado.xml"
 estado=$?
 set -e
 linea=$(grep -o '<assembly [^>]*>' "$HOME/resultado.xml" 2>/dev/null | head -1)

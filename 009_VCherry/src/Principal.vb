@@ -818,7 +818,8 @@ Partial Public Class Principal
     End Sub
 
     ''' <summary>
-    ''' Each page button shows its page and hides the others.
+    ''' Each page button shows its page and hides the others. The settings page is brought in line
+    ''' with the current state each time it is opened.
     ''' </summary>
     Private Sub BotonesPagina_Click(sender As Object, e As EventArgs) Handles Button1.Click, Button2.Click, Button3.Click, Button10.Click, Button11.Click
         PanelPrincipal.Visible = sender Is Button1
@@ -826,6 +827,7 @@ Partial Public Class Principal
         PNDescargas.Visible = sender Is Button3
         PNConfiguraciones.Visible = sender Is Button10
         PNAcercaDe.Visible = sender Is Button11
+        If sender Is Button10 Then CargarConfiguraciones()
     End Sub
 
     ''' <summary>

@@ -12,9 +12,13 @@ Public Enum MetroColorStyle
 End Enum
 
 Namespace Forms
-    ''' <summary>Plain form: the Metro window frame is not drawn.</summary>
+    ''' <summary>Plain form without a system border: the form draws its own title bar and window buttons.</summary>
     Public Class MetroForm
         Inherits Form
+
+        Public Sub New()
+            FormBorderStyle = FormBorderStyle.None
+        End Sub
     End Class
 End Namespace
 

@@ -5,8 +5,9 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Test helpers: the working folder that scripts/test.sh prepares as the start command does (a copy
-''' of the shipped data behind a link "C:"), the download server stand-in, and one UI thread on which
-''' every test body runs, so that the parts' timers and events work as in the program.
+''' of the shipped data behind a link "C:", with the download server stand-in that the script starts),
+''' and one UI thread on which every test body runs, so that the parts' timers and events work as in
+''' the program.
 ''' </summary>
 Public Module Ayuda
     Public ReadOnly Raiz As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(Ayuda).Assembly.Location), "../../../.."))
@@ -14,25 +15,23 @@ Public Module Ayuda
     Public ReadOnly Datos As String = Trabajo & "/disco/MelraTix/VCherry"
     Public ReadOnly Documentos As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "/VCherry"
     Private ReadOnly Pendientes As New Concurrent.BlockingCollection(Of Action)
-    Private ReadOnly Servidores As New List(Of Process)
+    Private ReadOnly Hilo As Threading.Thread
 
     Sub New()
         Environment.CurrentDirectory = Trabajo
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Servidores.ForEach(Sub(P) P.Kill())
-        Servidores.Add(IniciaServidor(Raiz & "/stubs/servidor", 8765))
         ' The UI thread takes each test body from a timer of its own, so that the bodies run in the
         ' thread's own context, where the parts' default instances (My.Forms) live, as in the program.
         ' The thread touches no field of this module, which is still being initialised.
         Dim Cola As Concurrent.BlockingCollection(Of Action) = Pendientes
-        Dim Hilo As New Threading.Thread(Sub()
-                                             Dim Reloj As New Timer With {.Interval = 10}
-                                             AddHandler Reloj.Tick, Sub()
-                                                                        Dim Cuerpo As Action = Nothing
-                                                                        If Cola.TryTake(Cuerpo) Then Cuerpo()
-                                                                    End Sub
-                                             Reloj.Start()
-                                             Application.Run()
-                                         End Sub)
+        Hilo = New Threading.Thread(Sub()
+                                        Dim Reloj As New Timer With {.Interval = 10}
+                                        AddHandler Reloj.Tick, Sub()
+                                                                   Dim Cuerpo As Action = Nothing
+                                                                   If Cola.TryTake(Cuerpo) Then Cuerpo()
+                                                               End Sub
+                                        Reloj.Start()
+                                        Application.Run()
+                                    End Sub)
         Hilo.SetApartmentState(Threading.ApartmentState.STA)
         Hilo.IsBackground = True
         Hilo.Start()
@@ -79,6 +78,26 @@ Public Module Ayuda
         Loop
         Return Servidor
     End Function
+
+    ''' <summary>Ends a process that a test started, by its id, and waits for its end.</summary>
+    Public Sub TerminaProceso(Proceso As Process)
+        Process.Start("kill", Proceso.Id.ToString()).WaitForExit()
+        Proceso.WaitForExit()
+    End Sub
+
+    ''' <summary>
+    ''' After the last test, while the working folder is still the prepared one: closes the program's
+    ''' windows (the main window saves its settings as it closes) and ends the UI thread.
+    ''' </summary>
+    Public Sub TerminaEjecucion()
+        EnUI(Sub()
+                 For Each Abierta As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                     Abierta.Close()
+                 Next
+                 Application.ExitThread()
+             End Sub)
+        Hilo.Join()
+    End Sub
 
     ''' <summary>A control of a part, found by the name its designer gives it.</summary>
     Public Function Busca(Of T As Control)(Padre As Control, Nombre As String) As T
@@ -142,3 +161,20 @@ Public Module Ayuda
         Return Principal
     End Function
 End Module
+
+''' <summary>
+''' Every test class belongs to this one collection, whose fixture is disposed after its last test,
+''' so that the run ends by itself with the program's windows closed.
+''' </summary>
+<Xunit.CollectionDefinition("Programa")>
+Public Class Programa
+    Implements Xunit.ICollectionFixture(Of FinDeEjecucion)
+End Class
+
+Public Class FinDeEjecucion
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        TerminaEjecucion()
+    End Sub
+End Class

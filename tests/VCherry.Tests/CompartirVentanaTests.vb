@@ -2,6 +2,7 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>The sharing window, through CompartirVentana as its example host joins it.</summary>
+<Collection("Programa")>
 Public Class CompartirVentanaTests
 
     <Fact>

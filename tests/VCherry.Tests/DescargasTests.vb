@@ -3,6 +3,7 @@ Imports Xunit
 Imports VCherry
 
 ''' <summary>The download center's jobs, through CentroDescargas as the main window joins it.</summary>
+<Collection("Programa")>
 Public Class DescargasTests
 
     Private Shared Function Centro() As DwnlMng.CentroDescargas

@@ -3,6 +3,7 @@ Imports Xunit
 Imports VCherry
 
 ''' <summary>The main window's jobs, through the window as the program builds and starts it.</summary>
+<Collection("Programa")>
 Public Class PrincipalTests
 
     <Fact>
@@ -262,6 +263,10 @@ Public Class PrincipalTests
                  Assert.Equal(0.0, Multimedia().Opacity)
                  Assert.NotNull(P.Button4.BackgroundImage)
                  Assert.Null(P.Button5.BackgroundImage)
+                 Clic(P.Button6)
+                 Clic(P.Button10)
+                 Assert.True(P.Op2.Checked)
+                 Clic(P.Button4)
              End Sub)
     End Sub
 
@@ -354,14 +359,15 @@ Public Class PrincipalTests
                      End Sub)
             Next
         Finally
-            Process.Start("kill", Servidor.Id.ToString()).WaitForExit()
+            TerminaProceso(Servidor)
             EnUI(Sub() RestauraDatos())
         End Try
     End Sub
 
     ''' <summary>
-    ''' The update action ends the program (End), so it runs in a program of its own, started as the
-    ''' README starts it and clicked through with xdotool.
+    ''' The update action ends the program (End), so it runs in a program of its own on an X server of
+    ''' its own, started as the README starts it and clicked through with xdotool. Every step waits
+    ''' for what it needs: the X server, the start-up done (the usage time counts), the button shown.
     ''' </summary>
     <Fact>
     Public Sub Actualizar_IniciaElActualizadorQueNombraVersionIni_YCierraElPrograma()
@@ -370,39 +376,50 @@ Public Class PrincipalTests
         File.Delete(Registro)
         Dim Pantalla As String = ":" & (200 + Process.GetCurrentProcess().Id Mod 500)
         Dim Servidor As Process = Process.Start("Xvfb", Pantalla & " -screen 0 1280x800x24")
-        Threading.Thread.Sleep(1000)
-        Dim Inicio As New ProcessStartInfo("mono", """" & Raiz & "/009_VCherry/src/bin/Debug/VCherry.exe""") With {.UseShellExecute = False, .WorkingDirectory = Trabajo}
-        Inicio.EnvironmentVariables("DISPLAY") = Pantalla
-        Dim Programa As Process = Process.Start(Inicio)
-        Dim Xdotool As Func(Of String, String) = Function(Orden)
-                                                     Dim Llamada As New ProcessStartInfo("xdotool", Orden) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-                                                     Llamada.EnvironmentVariables("DISPLAY") = Pantalla
-                                                     Dim Salida As Process = Process.Start(Llamada)
-                                                     Dim Texto As String = Salida.StandardOutput.ReadToEnd()
-                                                     Salida.WaitForExit()
-                                                     Return Texto.Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).FirstOrDefault()
-                                                 End Function
+        Dim Programa As Process = Nothing
+        Dim Xdotool As Func(Of String, String()) = Function(Orden)
+                                                       Dim Llamada As New ProcessStartInfo("xdotool", Orden) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+                                                       Llamada.EnvironmentVariables("DISPLAY") = Pantalla
+                                                       Dim Salida As Process = Process.Start(Llamada)
+                                                       Dim Texto As String = Salida.StandardOutput.ReadToEnd()
+                                                       Salida.StandardError.ReadToEnd()
+                                                       Salida.WaitForExit()
+                                                       Return Texto.Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
+                                                   End Function
+        Dim Hasta As Func(Of Func(Of Boolean), Boolean) = Function(Condicion)
+                                                              Dim Limite As DateTime = DateTime.Now.AddSeconds(30)
+                                                              Do Until Condicion() OrElse DateTime.Now > Limite
+                                                                  Threading.Thread.Sleep(200)
+                                                              Loop
+                                                              Return Condicion()
+                                                          End Function
+        Dim VentanaPrincipal As String = Nothing
+        ' The second screen, hidden at start-up, lies over the main window: it is raised before each click.
         Dim Pulsa As Action(Of String) = Sub(Nombre)
-                                             Dim Limite As DateTime = DateTime.Now.AddSeconds(20)
-                                             Do While Xdotool("search --name ""^" & Nombre & "$""") Is Nothing AndAlso DateTime.Now < Limite
-                                                 Threading.Thread.Sleep(200)
-                                             Loop
-                                             Xdotool("windowraise " & Xdotool("search --name ""^VCherry$"""))
-                                             Xdotool("mousemove --window " & Xdotool("search --name ""^" & Nombre & "$""") & " 10 10 click 1")
+                                             Dim Busqueda As String = "search --onlyvisible --name ""^" & Nombre & "$"""
+                                             Assert.True(Hasta(Function() Xdotool(Busqueda).Length > 0))
+                                             Xdotool("windowraise " & VentanaPrincipal)
+                                             Xdotool("mousemove --window " & Xdotool(Busqueda)(0) & " 10 10 click 1")
                                          End Sub
         Try
+            Assert.True(Hasta(Function() Xdotool("getdisplaygeometry").Length > 0))
+            Dim Inicio As New ProcessStartInfo("mono", """" & Raiz & "/009_VCherry/src/bin/Debug/VCherry.exe""") With {.UseShellExecute = False, .WorkingDirectory = Trabajo}
+            Inicio.EnvironmentVariables("DISPLAY") = Pantalla
+            Programa = Process.Start(Inicio)
+            Assert.True(Hasta(Function() Xdotool("search --onlyvisible --name ""^00:00:0[1-9]$""").Length > 0))
+            ' The main window is the first window that the program creates.
+            VentanaPrincipal = Xdotool("search --maxdepth 1 --name ""^VCherry$""").Min(Function(Id) CLng(Id)).ToString()
             Pulsa("Descargas")
             Pulsa("Actualizar VCherry")
             Assert.True(Programa.WaitForExit(15000))
-            Dim Hasta As DateTime = DateTime.Now.AddSeconds(15)
-            Do Until File.Exists(Registro) OrElse DateTime.Now > Hasta
-                Threading.Thread.Sleep(200)
-            Loop
-            Assert.True(File.Exists(Registro))
+            Assert.True(Hasta(Function() File.Exists(Registro)))
         Finally
-            If Not Programa.HasExited Then Programa.Kill()
-            Process.Start("pkill", "-f UpdateApp.exe").WaitForExit()
-            Process.Start("kill", Servidor.Id.ToString()).WaitForExit()
+            If Programa IsNot Nothing AndAlso Not Programa.HasExited Then
+                Programa.Kill()
+                Programa.WaitForExit()
+            End If
+            ' Ending the X server also ends the updater that runs on it.
+            TerminaProceso(Servidor)
         End Try
     End Sub
 
