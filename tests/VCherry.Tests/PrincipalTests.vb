@@ -375,7 +375,7 @@ Public Class PrincipalTests
         Dim Registro As String = Datos & "/Updates/2/UpdateApp.log"
         File.Delete(Registro)
         Dim Pantalla As String = ":" & (200 + Process.GetCurrentProcess().Id Mod 500)
-        Dim Servidor As Process = Process.Start("Xvfb", Pantalla & " -screen 0 1280x800x24")
+        Dim Servidor As Process = Process.Start("Xvfb", Pantalla & " -noreset -screen 0 1280x800x24")
         Dim Programa As Process = Nothing
         Dim Xdotool As Func(Of String, String()) = Function(Orden)
                                                        Dim Llamada As New ProcessStartInfo("xdotool", Orden) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
