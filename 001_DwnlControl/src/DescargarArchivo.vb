@@ -9,16 +9,17 @@ Public Class DescargarArchivo
     '////////////////////////////////////////////////////////////////////////////////////////////////////////////////////
     Dim SLT As String = Chr(13) & Chr(10)
     Dim ArchivoTemporalRUTA As String
-    Dim TamanoArchivoOnline As Integer
+    Dim TamanoArchivoOnline As Long
     Dim Respuesta As String
     Dim NOMBRE As String
     Dim Cancelacion As Boolean
+    Dim FalloDescarga As Exception
     Dim DirDescarga As String
     Dim URL_ONLINE As String
     '////////////////////////////////////////////////////////////////////////////////////////////////////////////////////
 
     Private WithEvents CLIENTE As New WebClient()
-    Dim Tamano1, tamano2, controltiempo As Integer
+    Dim Tamano1, tamano2 As Long, controltiempo As Integer
     Public Idioma As String
     Dim CalculandoT, ConectandoT, DescargadoT, DeT, Descargando1Archivo As String
 
@@ -32,29 +33,29 @@ Public Class DescargarArchivo
             ArchivoTemporalRUTA = "C:/MelraTix/VCherry/DownloadTempFiles/0/Temp_" & TimeOfDay.Day & TimeOfDay.Month & TimeOfDay.Year & TimeOfDay.Hour & TimeOfDay.Minute & TimeOfDay.Second & TimeOfDay.Millisecond & ".temp"
             ' ---> Empezar a descargar
             Dim TER As WebRequest = WebRequest.Create(URL_MEDIA)
-            Dim RTA As WebResponse = TER.GetResponse()
-            ' ResponseUri is the address after any redirects, so the saved name comes from the
-            ' final address rather than URL_MEDIA.
-            Respuesta = RTA.ResponseUri.ToString
-            NOMBRE = NOMBRE_ARHIVO_ONLINE(Respuesta)
-            MetroProgressBar1.Maximum = 100
-            MetroProgressBar2.Maximum = 100
-            MetroProgressBar1.Value = 0
-            MetroProgressBar2.Value = 0
-            TamanoArchivoOnline = RTA.ContentLength
-            Label3.Text = Descargando1Archivo
-            Cancelacion = False
-            ' When the target already exists, nothing is downloaded yet. Panel1 asks first:
-            ' Button3 starts the download and Button4 ends without downloading.
-            If My.Computer.FileSystem.FileExists(DirDescarga & "/" & NOMBRE) Then
-                Label7.Text = DirDescarga & " \ " & NOMBRE
-                Panel1.Visible = True
-            Else
-                CLIENTE.DownloadFileAsync(New Uri(URL_MEDIA), ArchivoTemporalRUTA)
-            End If
+            Using RTA As WebResponse = TER.GetResponse()
+                ' ResponseUri is the address after any redirects, so the saved name comes from the
+                ' final address rather than URL_MEDIA.
+                Respuesta = RTA.ResponseUri.ToString
+                NOMBRE = NOMBRE_ARHIVO_ONLINE(Respuesta)
+                MetroProgressBar1.Maximum = 100
+                MetroProgressBar2.Maximum = 100
+                MetroProgressBar1.Value = 0
+                MetroProgressBar2.Value = 0
+                TamanoArchivoOnline = RTA.ContentLength
+                Label3.Text = Descargando1Archivo
+                Cancelacion = False
+                ' When the target already exists, nothing is downloaded yet. Panel1 asks first:
+                ' Button3 starts the download and Button4 ends without downloading.
+                If My.Computer.FileSystem.FileExists(DirDescarga & "/" & NOMBRE) Then
+                    Label7.Text = DirDescarga & " \ " & NOMBRE
+                    Panel1.Visible = True
+                Else
+                    CLIENTE.DownloadFileAsync(New Uri(URL_MEDIA), ArchivoTemporalRUTA)
+                End If
             ' This response only supplies the final address and the length. The file itself is
             ' fetched again by CLIENTE.
-            RTA.Close()
+            End Using
             ' <--- Empezar a descargar
         Catch ex As Exception
             ' <--- Enviar error de descarga  :  No se Encuentra
@@ -101,6 +102,8 @@ Public Class DescargarArchivo
     End Sub
     Private Sub CLIENTE_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles CLIENTE.DownloadFileCompleted
         CLIENTE.Dispose()
+        ' A download that failed (a cancel sets Cancelacion first) leaves no whole file to copy.
+        FalloDescarga = e.Error
         Finalizar()
     End Sub
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
@@ -122,7 +125,7 @@ Public Class DescargarArchivo
     ''' Values above 1024 KB switch to MB. For example, 2097152 bytes is 2048 KB, shown as "2 MB".
     ''' 1048576 bytes is exactly 1024 KB, which is not above the limit, so it stays "1024 KB".
     ''' </summary>
-    Public Function ConvertirAMB(ByVal Tamano As Integer) As String
+    Public Function ConvertirAMB(ByVal Tamano As Long) As String
         If (Tamano / 1024) > 1024 Then
             Return Math.Round(Tamano / 1024 / 1024, 2).ToString + " MB"
         Else
@@ -134,7 +137,8 @@ Public Class DescargarArchivo
         ' cancel and Finalizar must then skip copying the file.
         Cancelacion = True
         Try
-            CLIENTE.CancelAsync()
+            ' A running download still holds its temp file: its completion (Finalizar) deletes it.
+            If CLIENTE.IsBusy Then CLIENTE.CancelAsync() : Exit Sub
             My.Computer.FileSystem.DeleteFile(ArchivoTemporalRUTA)
         Catch ex As Exception
             RaiseEvent CerrarDialogo()
@@ -156,10 +160,10 @@ Public Class DescargarArchivo
                 tamano2 = Info.Length
             End If
             If Tamano1 > tamano2 Then
-                Dim Resta As Integer = Tamano1 - tamano2
+                Dim Resta As Long = Tamano1 - tamano2
                 Label4.Text = ConvertirAMB(Resta) + "/s"
             Else
-                Dim Resta As Integer = tamano2 - Tamano1
+                Dim Resta As Long = tamano2 - Tamano1
                 Label4.Text = ConvertirAMB(Resta) + "/s"
             End If
         Catch ex As Exception
@@ -179,6 +183,7 @@ Public Class DescargarArchivo
         MetroProgressBar2.Value = 0
         Try
             If Cancelacion = False Then
+                If FalloDescarga IsNot Nothing Then Throw FalloDescarga
                 ' Overwrite is True because an existing file only gets here after the user
                 ' confirmed with Button3.
                 My.Computer.FileSystem.CopyFile(ArchivoTemporalRUTA, DirDescarga & "/" & NOMBRE, True)
@@ -194,11 +199,20 @@ Public Class DescargarArchivo
                 For Each Element As XmlElement In RootElements
                     RaiseEvent MostrarMensaje(Element.GetAttribute("ArchivoDescargado"), Element.GetAttribute("PuedeBuscarlo") & " <<" & DirDescarga & ">>.")
                 Next
+            ElseIf My.Computer.FileSystem.FileExists(ArchivoTemporalRUTA) Then
+                ' A cancelled download: its client has released the temp file by now.
+                My.Computer.FileSystem.DeleteFile(ArchivoTemporalRUTA)
             End If
         Catch ex As Exception
-
+            ' -- The download failed, or the file could not be saved in DirDescarga
+            Dim DOC As New XmlDocument()
+            DOC.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper & ".xml")
+            Dim RootElements As XmlNodeList = CType(DOC.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
+            For Each Element As XmlElement In RootElements
+                RaiseEvent MostrarMensaje(Element.GetAttribute("ErrorDescarga"), If(FalloDescarga Is Nothing, Element.GetAttribute("ErrorDescargaMensaje2") & " <<" & DirDescarga & ">>.", Element.GetAttribute("ErrorDescargaMensaje1")))
+            Next
         End Try
-        ' Raised on every path: completed, cancelled or failed copy.
+        ' Raised on every path: completed, cancelled, failed download or failed copy.
         RaiseEvent CerrarDialogo()
     End Sub
     <System.ComponentModel.Category("Tema"), System.ComponentModel.Description("Cambia el color de la aplicación.")>

@@ -13,12 +13,12 @@ Public Class DescargarVariosArchivos
     Private RUTA_FINAL As String
     Private MODO_NOMBRE As Integer
     Private ArchivoTemporal As String
-    Private TamanoArchivoOnline As Integer
+    Private TamanoArchivoOnline As Long
     Private Err As Boolean
     Private Contador As Integer
     Private WithEvents CLIENTE As New WebClient
-    Private Tamano1 As Integer
-    Private tamano2 As Integer
+    Private Tamano1 As Long
+    Private tamano2 As Long
     Private controltiempo As Integer
     ''''Variables de idiomas
     Public Idioma As String
@@ -168,7 +168,7 @@ Public Class DescargarVariosArchivos
         PROGRESO1.Stop()
         VELOCIDAD.Stop()
 
-        If Err = False Then
+        If Err = False And e.Error Is Nothing Then
             LISTA_URLS.RemoveAt(0)
             If MODO_NOMBRE = 1 Then
                 LISTA_NOMBRES.RemoveAt(0)
@@ -181,6 +181,16 @@ Public Class DescargarVariosArchivos
             Label4.Text = "..."
             Contador = Contador + 1
             COPIA.Start()
+        ElseIf Err = False Then
+            ''la descarga falló: nada que copiar, la lista termina con el error
+            Dim doc As New XmlDocument
+            doc.XmlResolver = Nothing
+            doc.Load("C:/MelraTix/VCherry/Lang/" & Idioma.ToUpper() & ".xml")
+            Dim elemento1 As XmlNodeList = DirectCast(doc.GetElementsByTagName("Idioma")(0), XmlElement).GetElementsByTagName("Elementos")
+            For Each hijo As XmlElement In elemento1
+                RaiseEvent MostrarMensaje(hijo.GetAttribute("ErrorDescarga"), hijo.GetAttribute("ErrorDescargaMensaje1"))
+            Next
+            RaiseEvent CerrarDialogo()
         Else
 
         End If
@@ -251,7 +261,7 @@ Public Class DescargarVariosArchivos
         End Try
     End Sub
 
-    Public Function ConvertirAMB(ByVal Tamano As Integer) As String
+    Public Function ConvertirAMB(ByVal Tamano As Long) As String
         If Tamano / 1024 > 1024 Then
             Return Math.Round(Tamano / 1024 / 1024, 2).ToString & " MB"
         Else
@@ -260,8 +270,8 @@ Public Class DescargarVariosArchivos
     End Function
 
     Private Sub VELOCIDAD_Tick(sender As Object, e As EventArgs) Handles VELOCIDAD.Tick
-        Dim Val1 As Integer
-        Dim Val2 As Integer
+        Dim Val1 As Long
+        Dim Val2 As Long
         Try
             Dim FILEEXIST2 As New System.IO.FileInfo(ArchivoTemporal)
 

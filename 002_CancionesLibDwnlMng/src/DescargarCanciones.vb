@@ -92,7 +92,8 @@ Public Class DescargarCanciones
                     xmldoc.Load("C:/MelraTix/VCherry/DownloadTempFiles/Canciones/Canciones.xml")
                     Dim xmlnode As XmlNodeList
                     ' Expects a DwnlMng element holding Canciones720p elements. Any exception from
-                    ' here down ends in the Catch and shows the no-connection image.
+                    ' here down, except a thumbnail download, ends in the Catch and shows the
+                    ' no-connection image.
                     xmlnode = CType(xmldoc.GetElementsByTagName("DwnlMng")(0), XmlElement).GetElementsByTagName("Canciones720p")
                     Dim Inic As Int32
                     For Each XE As XmlElement In xmlnode
@@ -102,15 +103,17 @@ Public Class DescargarCanciones
                         MiniaturaNombre.Add(XE.GetAttribute("MiniaturaNombre"))
                     Next
                     ' Thumbnails already on disk are not downloaded again. A name that
-                    ' RutaMiniatura rejects is skipped.
+                    ' RutaMiniatura rejects is skipped, and so is a thumbnail that fails to
+                    ' download: its row shows the fallback image.
                     For Inic = 0 To MiniaturaURL.Count - 1
                         Dim RutaMin As String = RutaMiniatura(MiniaturaNombre.Item(Inic))
                         If RutaMin Is Nothing OrElse My.Computer.FileSystem.FileExists(RutaMin) = True Then
 
                         Else
-
-                            My.Computer.Network.DownloadFile(MiniaturaURL.Item(Inic), RutaMin, "", "", True, 100, True, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
-
+                            Try
+                                My.Computer.Network.DownloadFile(MiniaturaURL.Item(Inic), RutaMin, "", "", True, 100, True, Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
+                            Catch ex As Exception
+                            End Try
                         End If
                     Next
                     Dim i As Integer

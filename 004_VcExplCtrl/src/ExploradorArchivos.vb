@@ -507,7 +507,10 @@ Public Class ExploradorArchivos
                     '-----IMAGENES
                 Case ".jpg", ".Jpg", ".JPG", ".jpeg", ".Jpeg", ".JPEG", ".png", ".Png", ".PNG", ".bmp", ".Bmp", ".BMP", ".gif", ".Gif", ".GIF"
                     Try
-                        Large.Images.Add(ArchivosEnCarpeta(i), Image.FromFile(ArchivosEnCarpeta(i)))
+                        ' The list keeps a copy, so the user's picture is not held open.
+                        Using Foto As Image = Image.FromFile(ArchivosEnCarpeta(i))
+                            Large.Images.Add(ArchivosEnCarpeta(i), New Bitmap(Foto))
+                        End Using
                         Small.Images.Add(ArchivosEnCarpeta(i), Image.FromFile("C:/MelraTix/VCherry/Images/IconImage.png"))
                         Dim Lista_Data() As String = {My.Computer.FileSystem.GetFileInfo(ArchivosEnCarpeta(i)).Name.Replace(My.Computer.FileSystem.GetFileInfo(ArchivosEnCarpeta(i)).Extension, ""),
                                                         "",
@@ -527,7 +530,7 @@ Public Class ExploradorArchivos
                         ListaMultimedia.Items.Add(lista_archivos)
                     End Try
                     '-----MUSICA
-                Case ".mp3", ".Mp3", ".MP3", ".wma", ".Wma", ".WMA", ".acc", ".Acc", ".ACC", ".m4a", ".M4a", ".M4A", ".wav", ".Wav", ".WAV", ".ogg", ".Ogg", ".OGG"
+                Case ".mp3", ".Mp3", ".MP3", ".wma", ".Wma", ".WMA", ".aac", ".Aac", ".AAC", ".m4a", ".M4a", ".M4A", ".wav", ".Wav", ".WAV", ".ogg", ".Ogg", ".OGG"
                     Try
                         Dim Playlist As New ID3TagLibrary.MP3File(ArchivosEnCarpeta(i))
                         Try
@@ -617,7 +620,7 @@ Public Class ExploradorArchivos
                 Select Case My.Computer.FileSystem.GetFileInfo(RutaMarcada).Extension
                     '---- VIDEOS, IMAGENES, MUSICA, PRESENTACIONES Y TEXTO
                     Case ".mp4", ".Mp4", ".MP4", ".wmv", ".Wmv", ".WMV", ".mpg", ".Mpg", ".MPG", ".mpeg", ".Mpeg", ".MPEG", ".avi", ".Avi", ".AVI",
-                         ".jpg", ".Jpg", ".JPG", ".jpeg", ".Jpeg", ".JPEG", ".png", ".Png", ".PNG", ".bmp", ".Bmp", ".BMP", ".gif", ".Gif", ".GIF", ".mp3", ".Mp3", ".MP3", ".wma", ".Wma", ".WMA", ".acc", ".Acc", ".ACC", ".m4a", ".M4a", ".M4A", ".wav", ".Wav", ".WAV", ".ogg", ".Ogg", ".OGG", ".ppvc", ".Ppvc", ".PPVC", ".txt", ".Txt", ".TXT"
+                         ".jpg", ".Jpg", ".JPG", ".jpeg", ".Jpeg", ".JPEG", ".png", ".Png", ".PNG", ".bmp", ".Bmp", ".BMP", ".gif", ".Gif", ".GIF", ".mp3", ".Mp3", ".MP3", ".wma", ".Wma", ".WMA", ".aac", ".Aac", ".AAC", ".m4a", ".M4a", ".M4A", ".wav", ".Wav", ".WAV", ".ogg", ".Ogg", ".OGG", ".ppvc", ".Ppvc", ".PPVC", ".txt", ".Txt", ".TXT"
                         ItemRepMost.Enabled = True
                     Case Else
                         ItemRepMost.Enabled = False

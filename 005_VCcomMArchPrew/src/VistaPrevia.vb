@@ -84,7 +84,9 @@ Public Class VistaPrevia
             Try
                 Dim Portada As Bitmap = New Bitmap(295, 295)
                 Dim m_Graphic As System.Drawing.Graphics = Drawing.Graphics.FromImage(Portada)
-                m_Graphic.DrawImage(Image.FromFile(ARCHIVO_SELECCIONADO), 0, 0, Portada.Width, Portada.Height)
+                Using Imagen As Image = Image.FromFile(ARCHIVO_SELECCIONADO)
+                    m_Graphic.DrawImage(Imagen, 0, 0, Portada.Width, Portada.Height)
+                End Using
                 m_Graphic.DrawImage(Image.FromFile("C:/MelraTix/VCherry/Images/Barra.png"), 0, 125, 300, 50)
                 m_Graphic.DrawString(My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name, New Font("Segoe UI", 25, FontStyle.Regular, GraphicsUnit.Point), Brushes.White, 5, 125, StringFormat.GenericTypographic)
                 Button10.Enabled = True
@@ -100,7 +102,7 @@ Public Class VistaPrevia
                 LbNombeArchivo.Text = My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name
                 Return Portada
             End Try
-        ElseIf Extension = ".mp3" Or Extension = ".Mp3" Or Extension = ".MP3" Or Extension = ".wma" Or Extension = ".Wma" Or Extension = ".WMA" Or Extension = ".acc" Or Extension = ".Acc" Or Extension = ".ACC" Or Extension = ".m4a" Or Extension = ".M4a" Or Extension = ".M4A" Or Extension = ".wav" Or Extension = ".Wav" Or Extension = ".WAV" Or Extension = ".ogg" Or Extension = ".Ogg" Or Extension = ".OGG" Then
+        ElseIf Extension = ".mp3" Or Extension = ".Mp3" Or Extension = ".MP3" Or Extension = ".wma" Or Extension = ".Wma" Or Extension = ".WMA" Or Extension = ".aac" Or Extension = ".Aac" Or Extension = ".AAC" Or Extension = ".m4a" Or Extension = ".M4a" Or Extension = ".M4A" Or Extension = ".wav" Or Extension = ".Wav" Or Extension = ".WAV" Or Extension = ".ogg" Or Extension = ".Ogg" Or Extension = ".OGG" Then
             Try
                 ' All audio extensions, not only .mp3, are read through the ID3 reader.
                 Dim m_MP As ID3TagLibrary.MP3File = New ID3TagLibrary.MP3File(ARCHIVO_SELECCIONADO)
@@ -185,6 +187,8 @@ Public Class VistaPrevia
                     LbNombeArchivo.Text = My.Computer.FileSystem.GetFileInfo(ARCHIVO_SELECCIONADO).Name
                     Return Portada
                 Next
+                ' With no Diapositiva_0 element there is no slide to draw: read as a broken file.
+                Throw New XmlException("Diapositiva_0")
             Catch ex As Exception
                 Dim Portada As Bitmap = New Bitmap(295, 295)
                 Dim m_Graphic As System.Drawing.Graphics = Drawing.Graphics.FromImage(Portada)

@@ -86,9 +86,11 @@ Public Class DescargarBroadcasting
                         ' is reused as a cache and never fetched again.
                         If RutaMin Is Nothing OrElse My.Computer.FileSystem.FileExists(RutaMin) Then
                         Else
-                            ' A failed thumbnail download throws to the outer Catch, which drops
-                            ' the whole list and shows the no-connection image.
-                            My.Computer.Network.DownloadFile(MiniaturaURL(G1), RutaMin, "", "", True, 100, True, FileIO.UICancelOption.ThrowException)
+                            ' A failed thumbnail download is skipped: its row shows the fallback image.
+                            Try
+                                My.Computer.Network.DownloadFile(MiniaturaURL(G1), RutaMin, "", "", True, 100, True, FileIO.UICancelOption.ThrowException)
+                            Catch ex As Exception
+                            End Try
                         End If
                     Next
                     'Agregar Objetos

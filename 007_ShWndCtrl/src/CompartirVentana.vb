@@ -148,7 +148,9 @@ Public Class CompartirVentana
                     myFileType = ".gif" Or myFileType = ".Gif" Or myFileType = ".GIF" Then
                     BM = New Bitmap(500, 100) ' Creates a bitmap the size of the banner.
                     graphic = Graphics.FromImage(BM)
-                    graphic.DrawImage(Image.FromFile(ArchivosEnCarpeta.Item(i)), 0, 0, 100, 100)
+                    Using Imagen As Image = Image.FromFile(ArchivosEnCarpeta.Item(i))
+                        graphic.DrawImage(Imagen, 0, 0, 100, 100)
+                    End Using
                     graphic.DrawString(My.Computer.FileSystem.GetFileInfo(ArchivosEnCarpeta.Item(i)).Name, New Font("Segoe UI", 15), Brushes.White, 110, 13, StringFormat.GenericTypographic)
                     graphic.DrawString(ObtieneTamanoEnKB(ArchivosEnCarpeta.Item(i)), New Font("Segoe UI", 10), Brushes.White, 110, 43, StringFormat.GenericTypographic)
                     TT = ArchivosEnCarpeta.Item(i).Replace(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "C:\...")
@@ -157,7 +159,7 @@ Public Class CompartirVentana
                     BtC.BackgroundImage = BM
                 ElseIf myFileType = ".mp3" Or myFileType = ".Mp3" Or myFileType = ".MP3" Or
                     myFileType = ".wma" Or myFileType = ".Wma" Or myFileType = ".WMA" Or
-                    myFileType = ".acc" Or myFileType = ".Acc" Or myFileType = ".ACC" Or
+                    myFileType = ".aac" Or myFileType = ".Aac" Or myFileType = ".AAC" Or
                 myFileType = ".m4a" Or myFileType = ".M4a" Or myFileType = ".M4A" Or
                 myFileType = ".wav" Or myFileType = ".Wav" Or myFileType = ".WAV" Or
                 myFileType = ".ogg" Or myFileType = ".Ogg" Or myFileType = ".OGG" Then

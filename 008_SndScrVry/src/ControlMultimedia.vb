@@ -98,7 +98,7 @@ Public Class ControlMultimedia
 
         ElseIf Extencion = ".mp3" Or Extencion = ".Mp3" Or Extencion = ".MP3" Or
             Extencion = ".wma" Or Extencion = ".Wma" Or Extencion = ".WMA" Or
-            Extencion = ".acc" Or Extencion = ".Acc" Or Extencion = ".ACC" Or
+            Extencion = ".aac" Or Extencion = ".Aac" Or Extencion = ".AAC" Or
             Extencion = ".m4a" Or Extencion = ".M4a" Or Extencion = ".M4A" Or
             Extencion = ".wav" Or Extencion = ".Wav" Or Extencion = ".WAV" Or
             Extencion = ".ogg" Or Extencion = ".Ogg" Or Extencion = ".OGG" Then
@@ -351,12 +351,14 @@ Public Class ControlMultimedia
 
             Dim azar = New Random()
             Dim numero
+            Dim Restantes As New List(Of String)(Lista)
 
             For i = 0 To Lista.Count - 1
-                ' Next excludes its upper bound, so numero is always a valid index. The playlist
-                ' always has Lista.Count entries.
-                numero = azar.Next(0, Lista.Count)
-                ListaReproduccion.appendItem(FormMultimedia.AxWindowsMediaPlayer1.newMedia(Lista.Item(numero)))
+                ' Each song is drawn from those not yet added, so the playlist holds every song of
+                ' Lista once, in random order. Next excludes its upper bound.
+                numero = azar.Next(0, Restantes.Count)
+                ListaReproduccion.appendItem(FormMultimedia.AxWindowsMediaPlayer1.newMedia(Restantes.Item(numero)))
+                Restantes.RemoveAt(numero)
             Next
 
             If FondoEnMusicaAmbiente = False Then
@@ -591,8 +593,9 @@ Public Class ControlMultimedia
 
                     Try
                         'Obtengo el color del pixel 0,0 para poner el formulario de este color y asi evitar los bordes
-                        Dim Color As Color = New Bitmap(RutaArchivo).GetPixel(0, 0)
-                        FormMultimedia.BackColor = Color
+                        Using Imagen As New Bitmap(RutaArchivo)
+                            FormMultimedia.BackColor = Imagen.GetPixel(0, 0)
+                        End Using
                     Catch ex As Exception
                         ' en caso de error pongo el color negro
                         FormMultimedia.BackColor = Color.Black

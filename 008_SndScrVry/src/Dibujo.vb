@@ -95,6 +95,8 @@ Public Class Dibujo
 
         'dibujar el mapa de bits original redimensionado en el graphics del nuevo mapa de bits redimensionado
         gr_redimensionado.DrawImage(bmp_original, tamaño, New Rectangle(0, 0, bmp.Width, bmp.Height), GraphicsUnit.Pixel)
+        gr_redimensionado.Dispose()
+        bmp_original.Dispose()
 
         'devolver el mapa de bits 
         Return bmp_redimensionado

@@ -142,6 +142,101 @@ Public Class DescargasTests
     End Sub
 
     <Fact>
+    Public Sub Catalogos_UnaMiniaturaQueNoSeDescarga_SoloSuFilaMuestraLaImagenDeError()
+        Dim Catalogos As String = Path.Combine(Path.GetTempPath(), "catalogos")
+        Directory.CreateDirectory(Catalogos)
+        File.WriteAllText(Catalogos & "/Canciones.xml", File.ReadAllText(Raiz & "/stubs/servidor/Canciones.xml").Replace("sjjm_S_3.jpg", "no-existe.jpg").Replace("""sjjm_S_3""", """no-existe"""))
+        File.WriteAllText(Catalogos & "/Broadcasting.xml", File.ReadAllText(Raiz & "/stubs/servidor/Broadcasting.xml").Replace("programa_2.jpg", "no-existe.jpg").Replace("""programa_2""", """no-existe"""))
+        Dim Servidor As Process = IniciaServidor(Catalogos, 8766)
+        Try
+            EnUI(Sub()
+                     Dim Configuracion As String = File.ReadAllText(Datos & "/Lang/S_Config.xml")
+                     File.WriteAllText(Datos & "/Lang/S_Config.xml", Configuracion.Replace("8765/Canciones.xml", "8766/Canciones.xml").Replace("8765/Broadcasting.xml", "8766/Broadcasting.xml"))
+                     Dim C As DwnlMng.CentroDescargas = Centro()
+                     For Each Caso As Tuple(Of String, String, Integer) In {Tuple.Create("Button1", "DescargarCanciones1", 3), Tuple.Create("Button2", "DescargarBroadcasting1", 2)}
+                         Clic(Busca(Of Button)(Busca(Of Panel)(C, "PanelMenu"), Caso.Item1))
+                         Dim Filas As FlowLayoutPanel = Busca(Of FlowLayoutPanel)(Busca(Of UserControl)(C, Caso.Item2), "FlowLayoutPanel1")
+                         Assert.Equal(Caso.Item3, Filas.Controls.Count)
+                         Assert.Null(Filas.BackgroundImage)
+                         Assert.NotNull(Busca(Of PictureBox)(Filas, "PictureBox_" & (Caso.Item3 - 1)).BackgroundImage)
+                     Next
+                 End Sub)
+        Finally
+            TerminaProceso(Servidor)
+            EnUI(Sub() RestauraDatos())
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A server of this test's own on this machine: it counts the requests it takes, answers the first
+    ''' of each pair (the length) with a file that claims 3 GB and the second (the download) with a
+    ''' server error. Then a target name that a folder holds.
+    ''' </summary>
+    <Fact>
+    Public Sub UnoYVarios_UnArchivoDeMasDe2GBQueFallaAlDescargar_OQueNoSePuedeGuardar_AvisanDelError()
+        Dim Escucha As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Escucha.Start()
+        Dim Peticiones As Integer = 0
+        Dim Atiende As New Threading.Thread(Sub()
+                                                Try
+                                                    Do
+                                                        Using Cliente As Net.Sockets.TcpClient = Escucha.AcceptTcpClient(), Flujo As Net.Sockets.NetworkStream = Cliente.GetStream()
+                                                            Dim Estado As String = If(Threading.Interlocked.Increment(Peticiones) Mod 2 = 1, "200 OK", "500 Error")
+                                                            Dim Lector As New StreamReader(Flujo)
+                                                            Do While Lector.ReadLine() <> "" : Loop
+                                                            Dim Respuesta As Byte() = Text.Encoding.ASCII.GetBytes("HTTP/1.1 " & Estado & vbCrLf & "Content-Length: 3000000000" & vbCrLf & "Connection: close" & vbCrLf & vbCrLf & "primeros bytes")
+                                                            Flujo.Write(Respuesta, 0, Respuesta.Length)
+                                                        End Using
+                                                    Loop
+                                                Catch ex As Exception
+                                                    ' The listener is stopped at the end of the test.
+                                                End Try
+                                            End Sub) With {.IsBackground = True}
+        Atiende.Start()
+        Dim Url As String = "http://127.0.0.1:" & CType(Escucha.LocalEndpoint, Net.IPEndPoint).Port & "/grande.mp4"
+        Dim Fallo As String = "No se pudo descargar el archivo. Compruebe su conexión a Internet."
+        Try
+            EnUI(Sub()
+                     Dim C As DwnlMng.CentroDescargas = Centro()
+                     Dim Carpeta As String = Documentos & "/Fallos"
+                     Limpia(Carpeta)
+                     Dim Uno As DwnlControl.DescargarArchivo = Busca(Of DwnlControl.DescargarArchivo)(C, "DescargarArchivo1")
+                     Uno.Idioma = "S"
+                     Uno.Inicio()
+                     Uno.Visible = True
+                     Interfaz.MuestraMensaje("", "")
+                     Uno.DescargarArchivoM(Url, Carpeta)
+                     Assert.True(Espera(Function() Not Uno.Visible))
+                     Assert.Equal(2, Peticiones)
+                     Assert.Equal(Fallo, Ventana().Label12.Text)
+                     Assert.False(File.Exists(Carpeta & "/grande.mp4"))
+
+                     Dim Varios As DwnlControl.DescargarVariosArchivos = Busca(Of DwnlControl.DescargarVariosArchivos)(C, "DescargarVariosArchivos1")
+                     Varios.Idioma = "S"
+                     Varios.Inicio()
+                     Varios.Visible = True
+                     Interfaz.MuestraMensaje("", "")
+                     Varios.b(New List(Of String) From {Url}, Carpeta)
+                     Assert.True(Espera(Function() Not Varios.Visible))
+                     Assert.Equal(4, Peticiones)
+                     Assert.Equal(Fallo, Ventana().Label12.Text)
+                     Assert.False(File.Exists(Carpeta & "/grande.mp4"))
+
+                     Directory.CreateDirectory(Carpeta & "/sjjm_S_1_r720p.mp4")
+                     Uno.Visible = True
+                     Interfaz.MuestraMensaje("", "")
+                     Uno.DescargarArchivoM("http://127.0.0.1:8765/media/sjjm_S_1_r720p.mp4", Carpeta)
+                     Assert.True(Espera(Function() Not Uno.Visible))
+                     Assert.Equal("Error de descarga", Ventana().Label11.Text)
+                     Assert.Equal("No se pudo guardar el archivo en <<" & Carpeta & ">>.", Ventana().Label12.Text)
+                 End Sub)
+        Finally
+            Escucha.Stop()
+            Atiende.Join()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SinServidor_LosCatalogosMuestranLaImagenSinConexion()
         EnUI(Sub()
                  Try
