@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Starts VCherry (or, with "ejemplo", the example host of 007_ShWndCtrl) with Mono on the current display.
+# Starts VCherry (or, with "ejemplo", the example host of CompartirVentana) with Mono on the current display.
 # The program reads C:/MelraTix/VCherry/...: it runs in a working folder (.run, or $VCHERRY_TRABAJO) that
 # holds a copy of the shipped data (made once, kept between runs) and a link "C:" to it, with the updater
 # stand-in placed in Updates as an installed update would be. The download server stand-in
@@ -9,10 +9,10 @@ set -e
 top=$(cd "$(dirname "$0")/.." && pwd)
 work=${VCHERRY_TRABAJO:-$top/.run}
 data="$work/disco/MelraTix/VCherry"
-[ -f "$top/009_VCherry/src/bin/Debug/VCherry.exe" ] || dotnet build "$top/VCherry.slnx" -nologo -v q
+[ -f "$top/src/VCherry/bin/Debug/VCherry.exe" ] || dotnet build "$top/VCherry.slnx" -nologo -v q
 if [ ! -d "$data" ]; then
   mkdir -p "$work/disco"
-  cp -r "$top/009_VCherry/MelraTix" "$work/disco/"
+  cp -r "$top/src/VCherry/MelraTix" "$work/disco/"
   mkdir -p "$data/Updates/2"
   cp "$top/stubs/UpdateApp/bin/Debug/UpdateApp.exe" "$data/Updates/2/"
   printf 2 > "$data/Updates/Version.ini"
@@ -28,6 +28,6 @@ cd "$work"
 # XmlDocument.Load turns "C:/..." into "C:\..."; Mono maps those back when MONO_IOMAP is set.
 export MONO_IOMAP=all
 if [ "$1" = ejemplo ]; then
-  exec mono "$top/007_ShWndCtrl/example/bin/Debug/EjemploCompartirVentana.exe"
+  exec mono "$top/examples/EjemploCompartirVentana/bin/Debug/EjemploCompartirVentana.exe"
 fi
-exec mono "$top/009_VCherry/src/bin/Debug/VCherry.exe"
+exec mono "$top/src/VCherry/bin/Debug/VCherry.exe"

@@ -135,7 +135,7 @@ Public Module Ayuda
 
     ''' <summary>Puts the shipped data back in the working folder.</summary>
     Public Sub RestauraDatos()
-        My.Computer.FileSystem.CopyDirectory(Raiz & "/009_VCherry/MelraTix/VCherry", Datos, True)
+        My.Computer.FileSystem.CopyDirectory(Raiz & "/src/VCherry/MelraTix/VCherry", Datos, True)
     End Sub
 
     Public Sub CopiaCancion(Numero As Integer)

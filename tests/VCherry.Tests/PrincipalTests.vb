@@ -403,7 +403,7 @@ Public Class PrincipalTests
                                          End Sub
         Try
             Assert.True(Hasta(Function() Xdotool("getdisplaygeometry").Length > 0))
-            Dim Inicio As New ProcessStartInfo("mono", """" & Raiz & "/009_VCherry/src/bin/Debug/VCherry.exe""") With {.UseShellExecute = False, .WorkingDirectory = Trabajo}
+            Dim Inicio As New ProcessStartInfo("mono", """" & Raiz & "/src/VCherry/bin/Debug/VCherry.exe""") With {.UseShellExecute = False, .WorkingDirectory = Trabajo}
             Inicio.EnvironmentVariables("DISPLAY") = Pantalla
             Programa = Process.Start(Inicio)
             Assert.True(Hasta(Function() Xdotool("search --onlyvisible --name ""^00:00:0[1-9]$""").Length > 0))
