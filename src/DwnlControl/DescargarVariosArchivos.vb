@@ -33,7 +33,7 @@ Public Class DescargarVariosArchivos
     Private ArchivosRestantesT As String
     Private InizializandoT As String
 
-    Public Sub b(ByVal URL_MEDIA_ARCHIVOS As List(Of String), _
+    Public Sub DescargarVariosArchivosM(ByVal URL_MEDIA_ARCHIVOS As List(Of String), _
                                     ByVal DIRECTORIO_DESCARGA As String, Optional ByVal MODO_NOMBRADO As Integer = 0, Optional ByVal NOMBRE_ARCHIVOS As List(Of String) = Nothing)
         Dim Lista_completa As New List(Of String)
         Dim LISTA_NOMBRES_COMP As New List(Of String)

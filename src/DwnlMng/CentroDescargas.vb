@@ -80,7 +80,7 @@ Public Class CentroDescargas
         DescargarVariosArchivos1.Visible = True
         DescargarVariosArchivos1.Idioma = Idioma
         DescargarVariosArchivos1.Inicio()
-        DescargarVariosArchivos1.b(ColeccionDeArchivos, CarpetaCanciones)
+        DescargarVariosArchivos1.DescargarVariosArchivosM(ColeccionDeArchivos, CarpetaCanciones)
     End Sub
 
     Private Sub DescargaUnArchivo(Url As String, Carpeta As String)

@@ -216,7 +216,7 @@ Public Class DescargasTests
                      Varios.Inicio()
                      Varios.Visible = True
                      Interfaz.MuestraMensaje("", "")
-                     Varios.b(New List(Of String) From {Url}, Carpeta)
+                     Varios.DescargarVariosArchivosM(New List(Of String) From {Url}, Carpeta)
                      Assert.True(Espera(Function() Not Varios.Visible))
                      Assert.Equal(4, Peticiones)
                      Assert.Equal(Fallo, Ventana().Label12.Text)
