@@ -286,7 +286,7 @@ Public Class CompartirVentana
         Dim Diff As New TimeSpan(dayDifference, 0, 0, 0)
         Return currentDate.Add(Diff)
     End Function
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles BT1.Click
+    Private Sub BT1_Click(sender As Object, e As EventArgs) Handles BT1.Click
         FlowLayoutPanel1.Visible = True
         CentroDescargas1.Visible = False
         ' A missing folder for this week is created, then loaded. If it cannot be created,

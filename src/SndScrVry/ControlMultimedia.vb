@@ -145,7 +145,7 @@ Public Class ControlMultimedia
 
 #Region "Funciones Espiciales"
 
-    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles CONTROL_REPRODUCCION.Tick
+    Private Sub CONTROL_REPRODUCCION_Tick(sender As Object, e As EventArgs) Handles CONTROL_REPRODUCCION.Tick
 
         Dim horas As Integer
         Dim minutos As Integer
@@ -395,7 +395,7 @@ Public Class ControlMultimedia
         End Try
 
     End Sub
-    Private Sub Timer1_Tick_1(sender As Object, e As EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
         Dim P As Integer = FormMultimedia.AxWindowsMediaPlayer1.Ctlcontrols.currentPosition
         Dim D As Integer = FormMultimedia.AxWindowsMediaPlayer1.currentMedia.duration
@@ -548,7 +548,7 @@ Public Class ControlMultimedia
 
 
     End Sub
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles ControlPanelMonitorIdentificador.Tick
+    Private Sub ControlPanelMonitorIdentificador_Tick(sender As Object, e As EventArgs) Handles ControlPanelMonitorIdentificador.Tick
         ControlPanelMonitorIdentificador.Stop()
         FormMultimedia.PanelMonitor.Visible = False
     End Sub

@@ -504,12 +504,12 @@ Partial Public Class Principal
     ''' CargarConfiguraciones does) never shows or hides the second screen again. Only a user click
     ''' does. The same applies to Op1 to Op4.
     ''' </summary>
-    Private Sub Op0_CheckedChanged(sender As Object, e As EventArgs) Handles Op0.Click
+    Private Sub Op0_Click(sender As Object, e As EventArgs) Handles Op0.Click
         ControlMultimedia1.OcultaSegundaPantalla()
         Resaltar()
     End Sub
 
-    Private Sub Op1_CheckedChanged(sender As Object, e As EventArgs) Handles Op1.Click
+    Private Sub Op1_Click(sender As Object, e As EventArgs) Handles Op1.Click
 
         Me.TopMost = True  'Necesario para que se visualice la segunda pantalla
         ControlMultimedia1.MuestraSegundaPantalla(0)
@@ -518,7 +518,7 @@ Partial Public Class Principal
 
     End Sub
 
-    Private Sub Op2_CheckedChanged(sender As Object, e As EventArgs) Handles Op2.Click
+    Private Sub Op2_Click(sender As Object, e As EventArgs) Handles Op2.Click
 
         Me.TopMost = True  'Necesario para que se visualice la segunda pantalla
         ControlMultimedia1.MuestraSegundaPantalla(1)
@@ -527,7 +527,7 @@ Partial Public Class Principal
 
     End Sub
 
-    Private Sub Op3_CheckedChanged(sender As Object, e As EventArgs) Handles Op3.Click
+    Private Sub Op3_Click(sender As Object, e As EventArgs) Handles Op3.Click
 
         Me.TopMost = True  'Necesario para que se visualice la segunda pantalla
         ControlMultimedia1.MuestraSegundaPantalla(2)
@@ -536,7 +536,7 @@ Partial Public Class Principal
 
     End Sub
 
-    Private Sub Op4_CheckedChanged(sender As Object, e As EventArgs) Handles Op4.Click
+    Private Sub Op4_Click(sender As Object, e As EventArgs) Handles Op4.Click
 
         Me.TopMost = True  'Necesario para que se visualice la segunda pantalla
         ControlMultimedia1.MuestraSegundaPantalla(3)
@@ -673,91 +673,91 @@ Partial Public Class Principal
         ColorTema = Panel7.BackColor
     End Sub
 
-    Private Sub Panel5_Paint() Handles Panel5.Click
+    Private Sub Panel5_Click() Handles Panel5.Click
         AplCl(Panel5.BackColor)
     End Sub
 
-    Private Sub Panel6_Paint() Handles Panel6.Click
+    Private Sub Panel6_Click() Handles Panel6.Click
         AplCl(Panel6.BackColor)
     End Sub
 
-    Private Sub Panel8_Paint() Handles Panel8.Click
+    Private Sub Panel8_Click() Handles Panel8.Click
         AplCl(Panel8.BackColor)
     End Sub
 
-    Private Sub Panel9_Paint() Handles Panel9.Click
+    Private Sub Panel9_Click() Handles Panel9.Click
         AplCl(Panel9.BackColor)
     End Sub
 
-    Private Sub Panel10_Paint() Handles Panel10.Click
+    Private Sub Panel10_Click() Handles Panel10.Click
         AplCl(Panel10.BackColor)
     End Sub
 
-    Private Sub Panel11_Paint() Handles Panel11.Click
+    Private Sub Panel11_Click() Handles Panel11.Click
         AplCl(Panel11.BackColor)
     End Sub
 
-    Private Sub Panel12_Paint() Handles Panel12.Click
+    Private Sub Panel12_Click() Handles Panel12.Click
         AplCl(Panel12.BackColor)
     End Sub
 
-    Private Sub Panel13_Paint() Handles Panel13.Click
+    Private Sub Panel13_Click() Handles Panel13.Click
         AplCl(Panel13.BackColor)
     End Sub
 
-    Private Sub Panel14_Paint() Handles Panel14.Click
+    Private Sub Panel14_Click() Handles Panel14.Click
         AplCl(Panel14.BackColor)
     End Sub
 
-    Private Sub Panel15_Paint() Handles Panel15.Click
+    Private Sub Panel15_Click() Handles Panel15.Click
         AplCl(Panel15.BackColor)
     End Sub
 
-    Private Sub Panel16_Paint() Handles Panel16.Click
+    Private Sub Panel16_Click() Handles Panel16.Click
         AplCl(Panel16.BackColor)
     End Sub
 
-    Private Sub Panel18_Paint() Handles Panel18.Click
+    Private Sub Panel18_Click() Handles Panel18.Click
         AplCl(Panel18.BackColor)
     End Sub
 
-    Private Sub Panel19_Paint() Handles Panel19.Click
+    Private Sub Panel19_Click() Handles Panel19.Click
         AplCl(Panel19.BackColor)
     End Sub
 
-    Private Sub Panel20_Paint() Handles Panel20.Click
+    Private Sub Panel20_Click() Handles Panel20.Click
         AplCl(Panel20.BackColor)
     End Sub
 
-    Private Sub Panel21_Paint() Handles Panel21.Click
+    Private Sub Panel21_Click() Handles Panel21.Click
         AplCl(Panel21.BackColor)
     End Sub
 
-    Private Sub Panel22_Paint() Handles Panel22.Click
+    Private Sub Panel22_Click() Handles Panel22.Click
         AplCl(Panel22.BackColor)
     End Sub
 
-    Private Sub Panel23_Paint() Handles Panel23.Click
+    Private Sub Panel23_Click() Handles Panel23.Click
         AplCl(Panel23.BackColor)
     End Sub
 
-    Private Sub Panel24_Paint() Handles Panel24.Click
+    Private Sub Panel24_Click() Handles Panel24.Click
         AplCl(Panel24.BackColor)
     End Sub
 
-    Private Sub Panel25_Paint() Handles Panel25.Click
+    Private Sub Panel25_Click() Handles Panel25.Click
         AplCl(Panel25.BackColor)
     End Sub
 
-    Private Sub Panel26_Paint() Handles Panel26.Click
+    Private Sub Panel26_Click() Handles Panel26.Click
         AplCl(Panel26.BackColor)
     End Sub
 
-    Private Sub Panel27_Paint() Handles Panel27.Click
+    Private Sub Panel27_Click() Handles Panel27.Click
         AplCl(Panel27.BackColor)
     End Sub
 
-    Private Sub Panel28_Paint() Handles Panel28.Click
+    Private Sub Panel28_Click() Handles Panel28.Click
         AplCl(Panel28.BackColor)
     End Sub
 

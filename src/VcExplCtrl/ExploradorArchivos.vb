@@ -640,7 +640,7 @@ Public Class ExploradorArchivos
     End Sub
 
 
-    Private Sub listView1_KeyDown(sender As Object, e As KeyEventArgs) Handles ListaMultimedia.KeyDown
+    Private Sub ListaMultimedia_KeyDown(sender As Object, e As KeyEventArgs) Handles ListaMultimedia.KeyDown
         ' Key value 13 is Enter.
         If e.KeyValue = 13 Then
             RaiseEvent EventoReproducir(ArchivoSeleccionado)
