@@ -32,8 +32,8 @@ Public Class DescargarArchivo
             ' The name changes only with the time of day, down to the millisecond.
             ArchivoTemporalRUTA = "C:/MelraTix/VCherry/DownloadTempFiles/0/Temp_" & TimeOfDay.Day & TimeOfDay.Month & TimeOfDay.Year & TimeOfDay.Hour & TimeOfDay.Minute & TimeOfDay.Second & TimeOfDay.Millisecond & ".temp"
             ' ---> Empezar a descargar
-            Dim TER As WebRequest = WebRequest.Create(URL_MEDIA)
-            Using RTA As WebResponse = TER.GetResponse()
+            Dim Peticion As WebRequest = WebRequest.Create(URL_MEDIA)
+            Using RTA As WebResponse = Peticion.GetResponse()
                 ' ResponseUri is the address after any redirects, so the saved name comes from the
                 ' final address rather than URL_MEDIA.
                 Respuesta = RTA.ResponseUri.ToString

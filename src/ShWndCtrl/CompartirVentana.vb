@@ -111,16 +111,15 @@ Public Class CompartirVentana
                         ' Every video type is opened as MPEG-4. Any failure, including a missing
                         ' title or cover picture, drops to the generic Video.png tile below.
                         archivoVideo = New TagLib.Mpeg4.File(ArchivosEnCarpeta.Item(i))
-                        Dim artist = ""
-                        artist = archivoVideo.Tag.Title
+                        Dim Titulo As String = archivoVideo.Tag.Title
                         ' An empty tag title is shown as "Sin Título".
-                        If artist = "" Then
-                            artist = "Sin Título"
+                        If Titulo = "" Then
+                            Titulo = "Sin Título"
                         End If
                         BM = New Bitmap(500, 100) ' Creates a bitmap the size of the banner.
                         graphic = Graphics.FromImage(BM)
                         graphic.DrawImage(GetImageFromByteArray(archivoVideo.Tag.Pictures(0).Data.Data), 0, 0, 100, 100)
-                        graphic.DrawString(artist, New Font("Segoe UI", 15), Brushes.White, 110, 13, StringFormat.GenericTypographic)
+                        graphic.DrawString(Titulo, New Font("Segoe UI", 15), Brushes.White, 110, 13, StringFormat.GenericTypographic)
                         graphic.DrawString(ObtieneTamanoEnMB(ArchivosEnCarpeta.Item(i)), New Font("Segoe UI", 10), Brushes.White, 110, 43, StringFormat.GenericTypographic)
                         ' The Documents folder prefix is shortened to "C:\..." for display only.
                         ' The path stored in ArchivosEnCarpeta stays complete.
@@ -203,20 +202,16 @@ Public Class CompartirVentana
     End Sub
 
     Public Function ObtieneTamanoEnMB(ByVal Archivo As String) As String
-        Dim strs As String
-        strs = My.Computer.FileSystem.GetFileInfo(Archivo).Length.ToString
-        Dim DBLa As Double = strs
+        Dim Longitud As Long = My.Computer.FileSystem.GetFileInfo(Archivo).Length
         ' Bytes are divided by 1024 twice. For example, 5,242,880 bytes gives "5.00 MB". The
         ' decimal separator follows the current culture.
-        Dim B = ((DBLa / 1024) / 1024).ToString("0.00") & " MB"
-        Return B
+        Return (Longitud / 1024 / 1024).ToString("0.00") & " MB"
     End Function
 
     Public Function ObtieneTamanoEnKB(ByVal Archivo As String) As String
-        Dim Dbla As Long = My.Computer.FileSystem.GetFileInfo(Archivo).Length
+        Dim Longitud As Long = My.Computer.FileSystem.GetFileInfo(Archivo).Length
         ' For example, 2,048 bytes gives "2.00 KB". This is used only for image tiles.
-        Dim B = (Dbla / 1024).ToString("0.00") & " KB"
-        Return B
+        Return (Longitud / 1024).ToString("0.00") & " KB"
     End Function
 
     Public Function GetImageFromByteArray(ByVal bytes As Byte()) As Bitmap

@@ -19,8 +19,8 @@ Public Class Dibujo
         ' If the ID3v2 title cannot be read, it falls back to "Sin Título", as an empty title does
         ' below.
         Try
-            Dim WMP As TagLib.Tag = Archivo.GetTag(TagLib.TagTypes.Id3v2)
-            Titulo = WMP.Title
+            Dim Etiqueta As TagLib.Tag = Archivo.GetTag(TagLib.TagTypes.Id3v2)
+            Titulo = Etiqueta.Title
         Catch ex As Exception
             Titulo = "Sin Título"
         End Try
@@ -33,8 +33,8 @@ Public Class Dibujo
         ' Interprete takes the album name; if it cannot be read, it stays empty and an empty line
         ' is drawn.
         Try
-            Dim WMP As TagLib.Tag = Archivo.GetTag(TagLib.TagTypes.Id3v2)
-            Interprete = WMP.Album
+            Dim Etiqueta As TagLib.Tag = Archivo.GetTag(TagLib.TagTypes.Id3v2)
+            Interprete = Etiqueta.Album
         Catch ex As Exception
         End Try
 

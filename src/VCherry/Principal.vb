@@ -195,8 +195,8 @@ Partial Public Class Principal
 
         ' Version.ini must contain only an integer, because the implicit conversion throws on
         ' anything else. That number names the update subfolder whose UpdateApp.exe is started.
-        Dim VVEnd As Integer = My.Computer.FileSystem.ReadAllText("C:/MelraTix/VCherry/Updates/Version.ini")
-        Process.Start(IO.Path.GetFullPath("C:/MelraTix/VCherry/Updates/" & VVEnd & "/UpdateApp.exe"))
+        Dim VersionActualizacion As Integer = My.Computer.FileSystem.ReadAllText("C:/MelraTix/VCherry/Updates/Version.ini")
+        Process.Start(IO.Path.GetFullPath("C:/MelraTix/VCherry/Updates/" & VersionActualizacion & "/UpdateApp.exe"))
         End
 
     End Sub
@@ -659,7 +659,7 @@ Partial Public Class Principal
     ''' ColorTema are rebuilt from R, G and B alone, so any alpha in Col is dropped and the stored
     ''' theme is always opaque.
     ''' </summary>
-    Private Sub AplCl(Col As Color)
+    Private Sub AplicaColor(Col As Color)
         MetroTrackBar1.Value = Col.R
         MetroTrackBar2.Value = Col.G
         MetroTrackBar3.Value = Col.B
@@ -674,91 +674,91 @@ Partial Public Class Principal
     End Sub
 
     Private Sub Panel5_Click() Handles Panel5.Click
-        AplCl(Panel5.BackColor)
+        AplicaColor(Panel5.BackColor)
     End Sub
 
     Private Sub Panel6_Click() Handles Panel6.Click
-        AplCl(Panel6.BackColor)
+        AplicaColor(Panel6.BackColor)
     End Sub
 
     Private Sub Panel8_Click() Handles Panel8.Click
-        AplCl(Panel8.BackColor)
+        AplicaColor(Panel8.BackColor)
     End Sub
 
     Private Sub Panel9_Click() Handles Panel9.Click
-        AplCl(Panel9.BackColor)
+        AplicaColor(Panel9.BackColor)
     End Sub
 
     Private Sub Panel10_Click() Handles Panel10.Click
-        AplCl(Panel10.BackColor)
+        AplicaColor(Panel10.BackColor)
     End Sub
 
     Private Sub Panel11_Click() Handles Panel11.Click
-        AplCl(Panel11.BackColor)
+        AplicaColor(Panel11.BackColor)
     End Sub
 
     Private Sub Panel12_Click() Handles Panel12.Click
-        AplCl(Panel12.BackColor)
+        AplicaColor(Panel12.BackColor)
     End Sub
 
     Private Sub Panel13_Click() Handles Panel13.Click
-        AplCl(Panel13.BackColor)
+        AplicaColor(Panel13.BackColor)
     End Sub
 
     Private Sub Panel14_Click() Handles Panel14.Click
-        AplCl(Panel14.BackColor)
+        AplicaColor(Panel14.BackColor)
     End Sub
 
     Private Sub Panel15_Click() Handles Panel15.Click
-        AplCl(Panel15.BackColor)
+        AplicaColor(Panel15.BackColor)
     End Sub
 
     Private Sub Panel16_Click() Handles Panel16.Click
-        AplCl(Panel16.BackColor)
+        AplicaColor(Panel16.BackColor)
     End Sub
 
     Private Sub Panel18_Click() Handles Panel18.Click
-        AplCl(Panel18.BackColor)
+        AplicaColor(Panel18.BackColor)
     End Sub
 
     Private Sub Panel19_Click() Handles Panel19.Click
-        AplCl(Panel19.BackColor)
+        AplicaColor(Panel19.BackColor)
     End Sub
 
     Private Sub Panel20_Click() Handles Panel20.Click
-        AplCl(Panel20.BackColor)
+        AplicaColor(Panel20.BackColor)
     End Sub
 
     Private Sub Panel21_Click() Handles Panel21.Click
-        AplCl(Panel21.BackColor)
+        AplicaColor(Panel21.BackColor)
     End Sub
 
     Private Sub Panel22_Click() Handles Panel22.Click
-        AplCl(Panel22.BackColor)
+        AplicaColor(Panel22.BackColor)
     End Sub
 
     Private Sub Panel23_Click() Handles Panel23.Click
-        AplCl(Panel23.BackColor)
+        AplicaColor(Panel23.BackColor)
     End Sub
 
     Private Sub Panel24_Click() Handles Panel24.Click
-        AplCl(Panel24.BackColor)
+        AplicaColor(Panel24.BackColor)
     End Sub
 
     Private Sub Panel25_Click() Handles Panel25.Click
-        AplCl(Panel25.BackColor)
+        AplicaColor(Panel25.BackColor)
     End Sub
 
     Private Sub Panel26_Click() Handles Panel26.Click
-        AplCl(Panel26.BackColor)
+        AplicaColor(Panel26.BackColor)
     End Sub
 
     Private Sub Panel27_Click() Handles Panel27.Click
-        AplCl(Panel27.BackColor)
+        AplicaColor(Panel27.BackColor)
     End Sub
 
     Private Sub Panel28_Click() Handles Panel28.Click
-        AplCl(Panel28.BackColor)
+        AplicaColor(Panel28.BackColor)
     End Sub
 
 #Region "Ventana"

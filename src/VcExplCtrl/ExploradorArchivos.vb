@@ -590,9 +590,9 @@ Public Class ExploradorArchivos
     Function ObtieneTamanoEnMB(ByVal Archivo As String) As String
         'VARIABLE QUE GUARDA EL TAMAÑO DEL ARCHIVO EN Megabytes
         Dim MbConvert As Double
-        Dim longitud As String = My.Computer.FileSystem.GetFileInfo(Archivo).Length.ToString
+        Dim longitud As Long = My.Computer.FileSystem.GetFileInfo(Archivo).Length
         'OBTENEMOS EL TAMAño EN Megabytes SABIENDO QUE EN UN MEGA HAY 1024 kB y que un megabyte son 1024 * 1024 bytes
-        MbConvert = CDbl(longitud) / 1024 / 1024
+        MbConvert = longitud / 1024 / 1024
         Return MbConvert.ToString("0.00") & " MB"
     End Function
 #Region "OBTIENE IMAGENES"

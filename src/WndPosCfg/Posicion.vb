@@ -10,8 +10,6 @@ Public Class Posicion
         Dim alto As Integer
         Dim ancho As Integer
         Dim ModoVentana As Integer
-        Dim TamaņoTemp As Size
-        Dim PosicionTemp As Point
 
         Dim doc As New Xml.XmlDocument
         Dim nodos As XmlNodeList
@@ -34,10 +32,8 @@ Public Class Posicion
         If ModoVentana = 0 Then
             ' Normal is set first so the size and location below apply to normal bounds.
             Formulario.WindowState = Windows.Forms.FormWindowState.Normal
-            TamaņoTemp = New Size(ancho, alto)
-            Formulario.Size = TamaņoTemp
-            PosicionTemp = New Size(posX, posY)
-            Formulario.Location = PosicionTemp
+            Formulario.Size = New Size(ancho, alto)
+            Formulario.Location = New Point(posX, posY)
         Else
             Formulario.WindowState = Windows.Forms.FormWindowState.Maximized
         End If
