@@ -6,7 +6,7 @@ Public Class DescargarBroadcasting
     ''' <summary>
     ''' CR+LF, used to split the row details onto two lines.
     ''' </summary>
-    Public SLT As String = Chr(13) + Chr(10)
+    Public SLT As String = vbCrLf
     Dim Titulo As New List(Of String)
     Dim Url As New List(Of String)
     Dim Tam As New List(Of String)

@@ -247,7 +247,7 @@ Public Class DescargarCanciones
         Dim xmlnode As XmlNodeList
         xmlnode = CType(xmldoc.GetElementsByTagName("Config")(0), XmlElement).GetElementsByTagName("CentroDescargas")
         For Each XE As XmlElement In xmlnode
-            CancionesLinks = XE.GetAttribute("CancionesLinks").ToString
+            CancionesLinks = XE.GetAttribute("CancionesLinks")
         Next
     End Function
     ''' <summary>

@@ -7,7 +7,7 @@ Public Class DescargarArchivo
     Public Event CerrarDialogo()
 
     '////////////////////////////////////////////////////////////////////////////////////////////////////////////////////
-    Dim SLT As String = Chr(13) & Chr(10)
+    Dim SLT As String = vbCrLf
     Dim ArchivoTemporalRUTA As String
     Dim TamanoArchivoOnline As Long
     Dim Respuesta As String

@@ -5,7 +5,7 @@ Public Class DescargarVariosArchivos
     Public Event MostrarMensaje(Titulo As String, Mensaje As String)
     Public Event CerrarDialogo()
 
-    Dim SLT As String = Chr(13) & Chr(10) ''saltos de linea
+    Dim SLT As String = vbCrLf ''saltos de linea
     Private LISTA_URLS As New List(Of String)
     Private LISTA_NOMBRES As New List(Of String)
     Private DIRECTORIO As String

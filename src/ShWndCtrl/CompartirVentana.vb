@@ -97,7 +97,7 @@ Public Class CompartirVentana
                 BtC.Size = New Size(400, 100)
                 BtC.Cursor = Cursors.Hand
 
-                Dim myFileType As String, BM As Bitmap, graphic As Graphics, archivoVideo As TagLib.Mpeg4.File, TT As String, TAM As String
+                Dim myFileType As String, BM As Bitmap, graphic As Graphics, archivoVideo As TagLib.Mpeg4.File, TT As String
                 myFileType = My.Computer.FileSystem.GetFileInfo(ArchivosEnCarpeta.Item(i)).Extension
                 ' Only the three casings listed match, for example ".mp4", ".Mp4" and ".MP4".
                 ' Files with any other extension still get a clickable tile, but with no

@@ -426,7 +426,7 @@ Public Class ControlMultimedia
 
         ' The file must contain a SndScrVry element. Otherwise (0) is Nothing and this line
         ' throws.
-        xElem = CType(CType(xDoc.GetElementsByTagName("SndScrVry")(0), Xml.XmlElement).GetElementsByTagName("Config"), Xml.XmlNodeList)
+        xElem = CType(xDoc.GetElementsByTagName("SndScrVry")(0), Xml.XmlElement).GetElementsByTagName("Config")
 
         Dim config As Xml.XmlElement
 

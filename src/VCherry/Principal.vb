@@ -473,13 +473,13 @@ Partial Public Class Principal
 
         CheckBox2.Checked = ControlMultimedia1.OcultarBordesEnImagen
 
-        ' ModoImagen values 0 to 4 map to RadioButton6, 2, 3, 4 and 5 in that order. Value 0 is
-        ' not RadioButton1.
-        If ControlMultimedia1.ModoImagen = 0 Then RadioButton6.Checked = True
-        If ControlMultimedia1.ModoImagen = 1 Then RadioButton2.Checked = True
-        If ControlMultimedia1.ModoImagen = 2 Then RadioButton3.Checked = True
-        If ControlMultimedia1.ModoImagen = 3 Then RadioButton4.Checked = True
-        If ControlMultimedia1.ModoImagen = 4 Then RadioButton5.Checked = True
+        ' ModoImagen holds an ImageLayout: None, Tile, Center, Stretch and Zoom map to RadioButton6,
+        ' 2, 3, 4 and 5 in that order. None is not RadioButton1.
+        If ControlMultimedia1.ModoImagen = ImageLayout.None Then RadioButton6.Checked = True
+        If ControlMultimedia1.ModoImagen = ImageLayout.Tile Then RadioButton2.Checked = True
+        If ControlMultimedia1.ModoImagen = ImageLayout.Center Then RadioButton3.Checked = True
+        If ControlMultimedia1.ModoImagen = ImageLayout.Stretch Then RadioButton4.Checked = True
+        If ControlMultimedia1.ModoImagen = ImageLayout.Zoom Then RadioButton5.Checked = True
 
         'Tema de la app
         Panel6.BackColor = ColorTema
@@ -841,11 +841,11 @@ Partial Public Class Principal
         ControlMultimedia1.OcultarBordesEnImagen = CheckBox2.Checked
         ControlMultimedia1.MostrarTextoAno = CheckBox3.Checked
         ControlMultimedia1.FondoEnMusicaAmbiente = CheckBox4.Checked
-        If RadioButton6.Checked Then ControlMultimedia1.ModoImagen = 0
-        If RadioButton2.Checked Then ControlMultimedia1.ModoImagen = 1
-        If RadioButton3.Checked Then ControlMultimedia1.ModoImagen = 2
-        If RadioButton4.Checked Then ControlMultimedia1.ModoImagen = 3
-        If RadioButton5.Checked Then ControlMultimedia1.ModoImagen = 4
+        If RadioButton6.Checked Then ControlMultimedia1.ModoImagen = ImageLayout.None
+        If RadioButton2.Checked Then ControlMultimedia1.ModoImagen = ImageLayout.Tile
+        If RadioButton3.Checked Then ControlMultimedia1.ModoImagen = ImageLayout.Center
+        If RadioButton4.Checked Then ControlMultimedia1.ModoImagen = ImageLayout.Stretch
+        If RadioButton5.Checked Then ControlMultimedia1.ModoImagen = ImageLayout.Zoom
         ControlMultimedia1.OcultaTodo()
     End Sub
 

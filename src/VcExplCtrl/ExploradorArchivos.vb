@@ -196,13 +196,13 @@ Public Class ExploradorArchivos
         Dim FileStringConfig As String
         ' The text must keep the shape CargaConfiguraciones reads: a VcExplCtrl root with a Config
         ' element carrying both attributes.
-        FileStringConfig = "<?xml version=" & Chr(34) & "1.0" & Chr(34) & " encoding=" & Chr(34) & "utf-8" & Chr(34) & "?>" & SLT &
+        FileStringConfig = "<?xml version=""1.0"" encoding=""utf-8""?>" & SLT &
                    " <VcExplCtrl>" & SLT &
                    " <!--" & SLT &
                    "     Archivo de configuracion para el control explorador de VCherry" & SLT &
                    "     Autor: MelraTix 2019" & SLT &
                    " -->" & SLT &
-                   " <Config Vista=" & Chr(34) & Vista & Chr(34) & " DistanciaDivisor=" & Chr(34) & DistanciaDivisor & Chr(34) & "/>" & SLT &
+                   " <Config Vista=""" & Vista & """ DistanciaDivisor=""" & DistanciaDivisor & """/>" & SLT &
                    "</VcExplCtrl>"
         '-------ESCRIBIMOS EN EL ARCHIVO XML-------
         My.Computer.FileSystem.WriteAllText("C:/MelraTix/VCherry/Settings/VcExplCtrlConfig.xml", FileStringConfig, False)
@@ -641,8 +641,7 @@ Public Class ExploradorArchivos
 
 
     Private Sub ListaMultimedia_KeyDown(sender As Object, e As KeyEventArgs) Handles ListaMultimedia.KeyDown
-        ' Key value 13 is Enter.
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             RaiseEvent EventoReproducir(ArchivoSeleccionado)
         End If
     End Sub
@@ -723,7 +722,7 @@ Public Class ExploradorArchivos
 #Region "Mensaje de ruta inexistente"
     'Mensaje de ruta inexistente cuando se da ENTER EN EL CAMPO DE LA RUTA
     Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             If My.Computer.FileSystem.DirectoryExists(TextBox1.Text) Then
                 CargaArchivosEnListView(TextBox1.Text)
             Else

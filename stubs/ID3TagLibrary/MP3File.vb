@@ -7,7 +7,7 @@ Public Class MP3File
     ''' <summary>Throws when the file is missing or cannot be read as a media file.</summary>
     Public Sub New(Archivo As String)
         Using Medio As TagLib.File = TagLib.File.Create(Archivo)
-            Tag2 = New ID3v2Tag(CType(Medio.GetTag(TagLib.TagTypes.Id3v2), TagLib.Tag))
+            Tag2 = New ID3v2Tag(Medio.GetTag(TagLib.TagTypes.Id3v2))
         End Using
     End Sub
 End Class
