@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 Imports VCherry
 
-''' <summary>The download center's jobs, through CentroDescargas as the main window joins it.</summary>
+''' <summary>What the download center does, through CentroDescargas as the main window joins it.</summary>
 <Collection("Programa")>
 Public Class DescargasTests
 

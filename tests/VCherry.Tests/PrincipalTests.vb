@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 Imports VCherry
 
-''' <summary>The main window's jobs, through the window as the program builds and starts it.</summary>
+''' <summary>What the main window does, through the window as the program builds and starts it.</summary>
 <Collection("Programa")>
 Public Class PrincipalTests
 
