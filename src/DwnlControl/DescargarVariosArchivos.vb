@@ -14,7 +14,7 @@ Public Class DescargarVariosArchivos
     Private MODO_NOMBRE As Integer
     Private ArchivoTemporal As String
     Private TamanoArchivoOnline As Long
-    Private Err As Boolean
+    Private ListaDetenida As Boolean
     Private Contador As Integer
     Private WithEvents CLIENTE As New WebClient
     Private Tamano1 As Long
@@ -85,7 +85,7 @@ Public Class DescargarVariosArchivos
         MODO_NOMBRE = MODO_NOMBRADO
         Label3.Text = InizializandoT
         Contador = 0
-        Err = False
+        ListaDetenida = False
 
         ESPERA_INICIAL.Start()
 
@@ -106,7 +106,7 @@ Public Class DescargarVariosArchivos
             MetroProgressBar1.Maximum = TOTAL_ARCHIVOS
             MetroProgressBar1.Value = Contador + 1
             Label3.Text = DescargadoT & " " & TOTAL_ARCHIVOS & " " & ArchivosT & " - " & TOTAL_ARCHIVOS - Contador & " " & ArchivosRestantesT
-            Err = False
+            ListaDetenida = False
 
             ArchivoTemporal = "C:/MelraTix/VCherry/DownloadTempFiles/0/" &
             "Temp_" & TimeOfDay.Day & TimeOfDay.Month & TimeOfDay.Year & TimeOfDay.Hour & TimeOfDay.Minute & TimeOfDay.Second & TimeOfDay.Millisecond & ".temp"
@@ -130,7 +130,7 @@ Public Class DescargarVariosArchivos
         Catch ex As Exception
             PROGRESO1.Stop()
             VELOCIDAD.Stop()
-            Err = True
+            ListaDetenida = True
             Label2.Text = "..."
             Label1.Text = "..."
             Label3.Text = "..."
@@ -168,7 +168,7 @@ Public Class DescargarVariosArchivos
         PROGRESO1.Stop()
         VELOCIDAD.Stop()
 
-        If Err = False And e.Error Is Nothing Then
+        If ListaDetenida = False And e.Error Is Nothing Then
             LISTA_URLS.RemoveAt(0)
             If MODO_NOMBRE = 1 Then
                 LISTA_NOMBRES.RemoveAt(0)
@@ -181,7 +181,7 @@ Public Class DescargarVariosArchivos
             Label4.Text = "..."
             Contador = Contador + 1
             COPIA.Start()
-        ElseIf Err = False Then
+        ElseIf ListaDetenida = False Then
             ''la descarga falló: nada que copiar, la lista termina con el error
             Dim doc As New XmlDocument
             doc.XmlResolver = Nothing
@@ -305,7 +305,7 @@ Public Class DescargarVariosArchivos
     End Function
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Err = True
+        ListaDetenida = True
         Try
             CLIENTE.CancelAsync()
             CLIENTE.Dispose()
