@@ -53,8 +53,8 @@ Public Class DescargarArchivo
                 Else
                     CLIENTE.DownloadFileAsync(New Uri(URL_MEDIA), ArchivoTemporalRUTA)
                 End If
-            ' This response only supplies the final address and the length. The file itself is
-            ' fetched again by CLIENTE.
+                ' This response only supplies the final address and the length. The file itself is
+                ' fetched again by CLIENTE.
             End Using
             ' <--- Empezar a descargar
         Catch ex As Exception
